@@ -30,7 +30,7 @@ Public Class Form0
             Else
                 WriteLog("----------- Fast KD Print Mode -----------")
             End If
-            WriteLog(DateString() & " " & TimeString() & "(" & Format(Timer(), "0.000") & ")" & " - Loading...")
+            WriteLog(DateString() & " " & TimeString() & "(" & Format(DateAndTime.Timer, "0.000") & ")" & " - Loading...")
         End If
         If Command() = "-Normal" AndAlso Val(GetSetting(AppExeName, "Setting", "UsePreInternetStatus", "0")) = 1 Then
             fgInternetStatus = Val(GetSetting(AppExeName, "Setting", "PreInternetStatus", "0"))

@@ -176,7 +176,7 @@ errhandler:
         ' "09". The year stays at four digits.
         SendTime0.Text = Year(Now)
         SendTime1.Text = Format(Month(Now), "00")
-        SendTime2.Text = Format(Day(Now), "00")
+        SendTime2.Text = Format(DateAndTime.Day(Now), "00")
         SendTime3.Text = Format(Hour(Now), "00")
         SendTime4.Text = Format(Second(Now), "00")
 

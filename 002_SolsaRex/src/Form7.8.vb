@@ -24,7 +24,7 @@ Partial Public Class Form7
             fromCompany = GetKDCrop()
 
             Dim strconn As String
-            strconn = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppPath() & "/mdb/KD print.mdb"
+            strconn = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppPath & "/mdb/KD print.mdb"
             Dim conn As New System.Data.OleDb.OleDbConnection(strconn)
 
             Dim Comm1 As OleDbCommand          '定义命令
@@ -134,7 +134,7 @@ Partial Public Class Form7
         Else
             Dim fromAddrS As String
             Dim strconn As String
-            strconn = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppPath() & "/mdb/KD print.mdb"
+            strconn = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppPath & "/mdb/KD print.mdb"
             Dim conn As New System.Data.OleDb.OleDbConnection(strconn)
 
             Dim Comm1 As OleDbCommand          '定义命令
@@ -259,7 +259,7 @@ Partial Public Class Form7
         Else
             Dim toaddrS As String
             Dim strconn As String
-            strconn = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppPath() & "/mdb/KD print.mdb"
+            strconn = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppPath & "/mdb/KD print.mdb"
             Dim conn As New System.Data.OleDb.OleDbConnection(strconn)
 
             Dim Comm1 As OleDbCommand          '定义命令
@@ -367,7 +367,7 @@ Partial Public Class Form7
 
             Dim fromAddrS, toaddrS As String
             Dim strconn As String
-            strconn = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppPath() & "/mdb/KD print.mdb"
+            strconn = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppPath & "/mdb/KD print.mdb"
             Dim conn As New System.Data.OleDb.OleDbConnection(strconn)
 
             Dim Comm1 As OleDbCommand          '定义命令
