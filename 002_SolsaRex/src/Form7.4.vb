@@ -27,7 +27,7 @@ Partial Public Class Form7
         Dim ImgName As String
         ImgName = getINIdata(iniFile, "ImageName")
         Try
-            Image1.Image = Image.FromFile(AppPath & "\img\" & ImgName)
+            Image1.Image = Image.FromFile(IO.Path.Combine(AppPath, "img", ImgName))
             Image1.Refresh()
         Catch
             MsgBox(ImgName & "载入失败！", , "DEBUG")
