@@ -139,6 +139,15 @@ namespace HTTPDOWNLib
     [ComImport, TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FHidden), Guid("02299BDC-AF3A-4A7F-AC73-5F90034B903C"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface _DHttpDown
     {
+        [DispId(3)]
+        int MaxRunTaskNum { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1)]
+        string UserId { [MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.BStr)] get; [MethodImpl(MethodImplOptions.InternalCall)] [param: MarshalAs(UnmanagedType.BStr)] set; }
+
+        [DispId(2)]
+        string UserRegCode { [MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.BStr)] get; [MethodImpl(MethodImplOptions.InternalCall)] [param: MarshalAs(UnmanagedType.BStr)] set; }
+
         /// <summary>
         /// The thread count is marshalled as a 16-bit short, so values above 32767 do not fit.
         /// </summary>
@@ -159,6 +168,25 @@ namespace HTTPDOWNLib
     [Guid("EA799950-BC6F-46CA-B1C5-6CD9F458051B"), ComSourceInterfaces("HTTPDOWNLib._DHttpDownEvents\0\0"), TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl), ClassInterface(ClassInterfaceType.None), ComImport]
     public class HttpDownClass : _DHttpDown, HttpDown, _DHttpDownEvents_Event
     {
+        [DispId(3)]
+        public virtual extern int MaxRunTaskNum { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1)]
+        public virtual extern string UserId { [MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.BStr)] get; [MethodImpl(MethodImplOptions.InternalCall)] [param: MarshalAs(UnmanagedType.BStr)] set; }
+
+        [DispId(2)]
+        public virtual extern string UserRegCode { [MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.BStr)] get; [MethodImpl(MethodImplOptions.InternalCall)] [param: MarshalAs(UnmanagedType.BStr)] set; }
+
+        public virtual extern event _DHttpDownEvents_OnErrorEventHandler OnError;
+
+        public virtual extern event _DHttpDownEvents_OnProgressChangeEventHandler OnProgressChange;
+
+        public virtual extern event _DHttpDownEvents_OnTaskComplateEventHandler OnTaskComplate;
+
+        public virtual extern event _DHttpDownEvents_OnAllTaskComplateEventHandler OnAllTaskComplate;
+
+        public virtual extern event _DHttpDownEvents_OnTaskStartEventHandler OnTaskStart;
+
         /// <summary>
         /// These must keep the same DispIds and signatures as the interface members they implement.
         /// </summary>
@@ -170,5 +198,31 @@ namespace HTTPDOWNLib
 
         [DispId(6), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern int ClearDownTask();
+    }
+
+    /// <summary>
+    /// The control's events as .NET events; the runtime routes them through
+    /// _DHttpDownEvents_EventProvider to the _DHttpDownEvents connection point.
+    /// </summary>
+    [ComEventInterface(typeof(_DHttpDownEvents), typeof(_DHttpDownEvents_EventProvider)), TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
+    public interface _DHttpDownEvents_Event
+    {
+        event _DHttpDownEvents_OnErrorEventHandler OnError;
+
+        event _DHttpDownEvents_OnProgressChangeEventHandler OnProgressChange;
+
+        event _DHttpDownEvents_OnTaskComplateEventHandler OnTaskComplate;
+
+        event _DHttpDownEvents_OnAllTaskComplateEventHandler OnAllTaskComplate;
+
+        event _DHttpDownEvents_OnTaskStartEventHandler OnTaskStart;
+    }
+
+    /// <summary>
+    /// The coclass interface: "new HttpDown()" creates an HttpDownClass.
+    /// </summary>
+    [ComImport, Guid("02299BDC-AF3A-4A7F-AC73-5F90034B903C"), CoClass(typeof(HttpDownClass))]
+    public interface HttpDown : _DHttpDown, _DHttpDownEvents_Event
+    {
     }
 }
