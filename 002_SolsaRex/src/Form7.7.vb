@@ -178,7 +178,7 @@ errhandler:
         SendTime1.Text = Format(Month(Now), "00")
         SendTime2.Text = Format(DateAndTime.Day(Now), "00")
         SendTime3.Text = Format(Hour(Now), "00")
-        SendTime4.Text = Format(Second(Now), "00")
+        SendTime4.Text = Format(Minute(Now), "00")
 
     End Sub
 
@@ -689,9 +689,9 @@ errhandler:
                         ChkPayAfterReceive.Checked = False
                     Else
                         ChkPayAfterReceive.Checked = True
-                        ' When cash on delivery is set, the checkbox caption shows the stored text
-                        ' from column 26.
-                        ChkPayAfterReceive.Text = MyReader.GetString(26)
+                        ' When cash on delivery is set, the amount box shows the stored amount from
+                        ' column 26.
+                        AfterReceivePrice.Text = MyReader.GetString(26)
                     End If
                     ' Column 27 is an integer: 0 means the sender pays, and any other value means
                     ' the receiver pays.

@@ -295,9 +295,9 @@ Partial Public Class Form7
                 ChkPayAfterReceive.Checked = False
             Else
                 ChkPayAfterReceive.Checked = True
-                ' The pay-on-delivery checkbox caption is replaced with the stored amount text,
-                ' and only when the flag is not "0".
-                ChkPayAfterReceive.Text = KDData.GetString(26)
+                ' The pay-on-delivery amount box gets the stored amount, and only when the flag
+                ' is not "0".
+                AfterReceivePrice.Text = KDData.GetString(26)
             End If
             If KDData.GetInt32(27) = 0 Then
                 ChkPayBySender.Checked = True

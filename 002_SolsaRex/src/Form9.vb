@@ -297,9 +297,8 @@ Public Class Form9
                 End If
                 .ChkNotLimitPost.Checked = IIf(reader.GetString(24) = "0", False, True)
                 .ChkPayAfterReceive.Checked = IIf(reader.GetString(25) = "0", False, True)
-                ' The cash-on-delivery amount is shown as the checkbox caption, and only when the
-                ' flag is set.
-                If .ChkPayAfterReceive.Checked Then .ChkPayAfterReceive.Text = reader.GetString(26)
+                ' The cash-on-delivery amount goes into its box, and only when the flag is set.
+                If .ChkPayAfterReceive.Checked Then .AfterReceivePrice.Text = reader.GetString(26)
 
                 ' 0 means the sender pays; any other value means the receiver pays.
                 If reader.GetInt32(27) = 0 Then
