@@ -144,6 +144,16 @@ Friend Module Ui
         Return result
     End Function
 
+    ''' <summary>Test data set up straight in the program's database.</summary>
+    Sub Execute(ByVal sql As String)
+        Using connection As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Path.Combine(Output, "mdb", "KD print.mdb"))
+            connection.Open()
+            Using command As New Mono.Data.Sqlite.SqliteCommand(sql, connection)
+                command.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
     ''' <summary>The pages the stand-in printer wrote: each listing's lines.</summary>
     Function Printed() As List(Of String())
         Dim folder As String = Path.Combine(Output, "printed")
