@@ -41,11 +41,13 @@ Public Class ClsAddrHandle
         Return Addr0 & Addr2 & Addr3
     End Function
 
-    '文本中带有省、自治区、市、区、县等地区时为地址.
+    '文本中任一处带有省、自治区、市、区、县等地区时为地址.
     Public Function IsAddress(ByVal Text As String) As Integer
         Dim P As String = "", C As String = "", D As String = "", R As String = ""
-        Split(Text, P, C, D, R)
-        If P & C & D <> "" Then Return 1
+        For Start As Integer = 0 To Len(Text) - 1
+            Split(Text.Substring(Start), P, C, D, R)
+            If P & C & D <> "" Then Return 1
+        Next
         Return 0
     End Function
 

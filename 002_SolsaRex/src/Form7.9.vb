@@ -338,7 +338,7 @@ Partial Public Class Form7
         Dim TempInt As Integer
         Dim DiscountPos As Integer
         ' Clipboard.GetText gives an empty string when the clipboard holds no text.
-        Dim ProductName As String = Clipboard.GetText(TextDataFormat.Text)
+        Dim ProductName As String = Clipboard.GetText(TextDataFormat.UnicodeText)
         My.Computer.FileSystem.WriteAllText(AppPath & "\temp2.txt", ProductName, False, Encoding.Default)
         ProductName = ""
         FileOpen(1, AppPath & "\temp2.txt", OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)

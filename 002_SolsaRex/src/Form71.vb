@@ -30,6 +30,9 @@ Public Class Form71
         ' Sorting happens before titles replace names, so the list stays ordered by control name
         ' and ControlName(i) matches the sorted row i.
         CheckedListBox1.Sorted = True
+        ' Sorting is switched off again before the titles replace the names, so that no runtime
+        ' re-sorts the rows while they are renamed.
+        CheckedListBox1.Sorted = False
 
         EndIndex = CheckedListBox1.Items.Count - 1
         ReDim Flag(EndIndex)
@@ -42,6 +45,9 @@ Public Class Form71
             Sql = getINIdata(Form7.CurrIniFile, Name & ".Title")
             ControlName(i) = Name
             CheckedListBox1.Items(i) = IIf(Sql = "", Name, Sql)
+            ' The tick is set again on the sorted, renamed row, where a runtime that does not move
+            ' the check states along with the sorted items would have left it elsewhere.
+            CheckedListBox1.SetItemChecked(i, Trim(getINIdata(Form7.CurrIniFile, Name & ".Visable")) = "True")
         Next i
 
         ' The stored "1" or "0" converts to Boolean. Setting Checked also raises CheckedChanged,

@@ -299,7 +299,7 @@ L1:
         ' Polled every 200 ms. The button appears once the clipboard matches a layout
         ' Button1_Click accepts.
         If Not CmdPaste.Visible Then
-            T_TB = Clipboard.GetText(TextDataFormat.Text)
+            T_TB = Clipboard.GetText(TextDataFormat.UnicodeText)
             If T_TB <> "" Then
                 For D1 = 1 To Len(T_TB)
                     If Mid(T_TB, D1, 1) = "，" Then
@@ -323,7 +323,7 @@ L1:
     '用命令按钮代替 Hotkey，以避免某些错误。
     Private Sub CmdPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdPaste.Click
         ' Paste 文字。
-        Text1.Text = Clipboard.GetText(TextDataFormat.Text)
+        Text1.Text = Clipboard.GetText(TextDataFormat.UnicodeText)
         ' 清除剪贴板。
         Clipboard.Clear()
         CmdPaste.Visible = False

@@ -21,6 +21,7 @@ Public Class AddressTests
         Dim Addr As New SolsaRex.ClsAddrHandle
         Assert.Equal(1, Addr.IsAddress("浙江省杭州市西湖区文三路100号"))
         Assert.Equal(1, Addr.IsAddress("北京市朝阳区建国路1号"))
+        Assert.Equal(1, Addr.IsAddress("张三；13800000000；浙江省杭州市西湖区文三路100号(310012)"))
         Assert.Equal(0, Addr.IsAddress("张三"))
         Assert.Equal(0, Addr.IsAddress("13800000000"))
         Addr.SetFullAddr("文三路100号")

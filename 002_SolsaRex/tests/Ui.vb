@@ -16,6 +16,8 @@ Friend Module Ui
     Public ReadOnly Answers As New Queue(Of MsgBoxResult)
     ''' <summary>The text of every message box shown since the last Fresh.</summary>
     Public ReadOnly Messages As New List(Of String)
+    ''' <summary>The captions of those message boxes.</summary>
+    Public ReadOnly Captions As New List(Of String)
     ''' <summary>Called with any other modal window the program opens; it must close it.</summary>
     Public OnDialog As Action(Of Form)
     Public ReadOnly Home As String = Path.Combine(Path.GetTempPath(), "solsarex-tests-" & Process.GetCurrentProcess().Id)
@@ -71,6 +73,7 @@ Friend Module Ui
         For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
             If open.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(CStr(open.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(open)))
+                Captions.Add(open.Text)
                 open.DialogResult = If(Answers.Count > 0, CType(Answers.Dequeue(), DialogResult), DialogResult.OK)
             ElseIf open.Modal AndAlso open.Visible AndAlso OnDialog IsNot Nothing Then
                 OnDialog(open)
@@ -99,6 +102,7 @@ Friend Module Ui
         End Try
         Answers.Clear()
         Messages.Clear()
+        Captions.Clear()
         OnDialog = Nothing
     End Sub
 
@@ -159,5 +163,38 @@ Friend Module Ui
         Dim folder As String = Path.Combine(Output, "printed")
         If Not Directory.Exists(folder) Then Return New List(Of String())
         Return Directory.GetFiles(folder, "*.txt").OrderBy(Function(f) f).Select(Function(f) File.ReadAllLines(f)).ToList()
+    End Function
+
+    <Runtime.InteropServices.DllImport("libc")>
+    Private Function dup(ByVal fd As Integer) As Integer
+    End Function
+    <Runtime.InteropServices.DllImport("libc")>
+    Private Function dup2(ByVal fd As Integer, ByVal target As Integer) As Integer
+    End Function
+    <Runtime.InteropServices.DllImport("libc")>
+    Private Function close(ByVal fd As Integer) As Integer
+    End Function
+    <Runtime.InteropServices.DllImport("libc", CharSet:=Runtime.InteropServices.CharSet.Ansi)>
+    Private Function open(ByVal path As String, ByVal flags As Integer, ByVal mode As Integer) As Integer
+    End Function
+
+    ''' <summary>What the action and the programs it starts write to standard output and error.</summary>
+    Function Captured(ByVal action As Action, Optional ByVal wait As Integer = 0) As String
+        Dim file As String = Path.Combine(Home, "captured.txt")
+        Dim fd As Integer = open(file, &H241, &H1A4)
+        Dim saved1 As Integer = dup(1), saved2 As Integer = dup(2)
+        dup2(fd, 1)
+        dup2(fd, 2)
+        Try
+            action()
+            Pump(wait)
+        Finally
+            dup2(saved1, 1)
+            dup2(saved2, 2)
+            close(saved1)
+            close(saved2)
+            close(fd)
+        End Try
+        Return IO.File.ReadAllText(file)
     End Function
 End Module
