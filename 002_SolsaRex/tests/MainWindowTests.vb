@@ -338,4 +338,13 @@ Public Class MainWindowTests
                    Assert.True(w.ChkIsFile.Checked AndAlso w.ChkPayBySender.Checked)
                End Sub)
     End Sub
+    <Fact>
+    Public Sub ProductTextFromTheClipboardMarksTheDiscount()
+        Ui.Run(Sub()
+                   Dim w = Ui.Main()
+                   Clipboard.SetText("商品A 12.50-2" & vbCrLf & "商品B 3.00卖家优惠1" & vbCrLf & "运费")
+                   Ui.Invoke(w, "GetProductInfo")
+                   Assert.Equal("商品A 12.50× 无优惠2" & vbCrLf & "商品B 3.00×卖家优惠1" & vbCrLf & "运费" & vbCrLf, w.txtProductInfo.Text.TrimStart(ChrW(&HFEFF)))
+               End Sub)
+    End Sub
 End Class
