@@ -2,12 +2,7 @@
 <Collection("UI")>
 Public Class MainWindowTests
     Public Sub New()
-        Ui.Run(Sub()
-                   Ui.Fresh()
-                   Dim w = Ui.Main()
-                   If Not w.meuSTO.Checked Then w.meuSTO.PerformClick()
-                   w.meuClearAllInfo.PerformClick()
-               End Sub)
+        Ui.Run(AddressOf Ui.Fresh)
     End Sub
 
     Private Shared ReadOnly Carriers() As String = {"meuSTO", "meuSTO2", "meuSTO3", "meuSTO4", "meuSTO5", "meuYTO", "meuYTO2", "meuYTO3", "meuYTO4", "meuEMS", "meuTTKD", "meuTTKD2", "meuZTO", "meuZTO2", "meuHTKY", "meuHTKY2", "meuSURE", "meuSURE2", "meuSFKD", "meuSFKD2", "meuYDKD", "meuYDKD2", "meuChinaPost", "meuULink", "meuZJS", "meuQFKD", "meuCCES", "meuAirfex", "meuUC56", "meuUnitop"}

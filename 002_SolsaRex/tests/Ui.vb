@@ -18,8 +18,6 @@ Friend Module Ui
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>The captions of those message boxes.</summary>
     Public ReadOnly Captions As New List(Of String)
-    ''' <summary>Called with any other modal window the program opens; it must close it.</summary>
-    Public OnDialog As Action(Of Form)
     Public ReadOnly Home As String = Path.Combine(Path.GetTempPath(), "solsarex-tests-" & Process.GetCurrentProcess().Id)
     Public ReadOnly Output As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
 
@@ -75,8 +73,6 @@ Friend Module Ui
                 Messages.Add(CStr(open.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(open)))
                 Captions.Add(open.Text)
                 open.DialogResult = If(Answers.Count > 0, CType(Answers.Dequeue(), DialogResult), DialogResult.OK)
-            ElseIf open.Modal AndAlso open.Visible AndAlso OnDialog IsNot Nothing Then
-                OnDialog(open)
             End If
         Next
     End Sub
@@ -89,7 +85,7 @@ Friend Module Ui
         Next
     End Sub
 
-    ''' <summary>A fresh copy of the shipped database, no settings, no files from earlier runs.</summary>
+    ''' <summary>A fresh copy of the shipped database, no settings, no files from earlier runs, and the main window empty on its first carrier.</summary>
     Sub Fresh()
         File.Copy(Path.Combine(Output, "pristine", "KD print.mdb"), Path.Combine(Output, "mdb", "KD print.mdb"), True)
         For Each name As String In {"LastGood.ini", "temp.ini", "temp.txt", "temp2.txt"}
@@ -103,7 +99,9 @@ Friend Module Ui
         Answers.Clear()
         Messages.Clear()
         Captions.Clear()
-        OnDialog = Nothing
+        Dim window As SolsaRex.Form7 = Main()
+        If Not window.meuSTO.Checked Then window.meuSTO.PerformClick()
+        window.meuClearAllInfo.PerformClick()
     End Sub
 
     ''' <summary>The main window, opened directly (behind the licence check, so unregistered).</summary>

@@ -9,12 +9,7 @@ Public Class WindowTests
     End Property
 
     Public Sub New()
-        Ui.Run(Sub()
-                   Ui.Fresh()
-                   Dim w = Ui.Main()
-                   If Not w.meuSTO.Checked Then w.meuSTO.PerformClick()
-                   w.meuClearAllInfo.PerformClick()
-               End Sub)
+        Ui.Run(AddressOf Ui.Fresh)
     End Sub
 
     Private Shared Sub SaveWaybill(ByVal w As SolsaRex.Form7, ByVal number As String, ByVal receiver As String)
