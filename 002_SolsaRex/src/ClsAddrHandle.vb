@@ -58,7 +58,7 @@ Public Class ClsAddrHandle
     End Function
 
     Private Shared Sub Split(ByVal FullAddr As String, ByRef P As String, ByRef C As String, ByRef D As String, ByRef R As String)
-        R = Trim(FullAddr)
+        R = FullAddr & ""
         P = ""
         C = ""
         For Each Name As String In Municipalities

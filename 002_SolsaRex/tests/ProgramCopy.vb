@@ -44,10 +44,10 @@ Friend Class ProgramCopy
     End Function
 
     ''' <summary>The first window whose name (a window's title, a control's text) holds the text; the windows keep being served while it waits.</summary>
-    Public Function Window(ByVal text As String, Optional ByVal seconds As Integer = 40, Optional ByVal hidden As Boolean = False) As String
-        Dim deadline As Date = Now.AddSeconds(seconds)
+    Public Function Window(ByVal text As String) As String
+        Dim deadline As Date = Now.AddSeconds(40)
         Do
-            For Each id As String In Run("search " & If(hidden, "", "--onlyvisible ") & "--name """"").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+            For Each id As String In Run("search --onlyvisible --name """"").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
                 If Run("getwindowname " & id).Contains(text) Then Return id
                 Ui.Pump(1)
             Next
@@ -60,8 +60,8 @@ Friend Class ProgramCopy
         Run(String.Format("mousemove --window {0} {1} {2} click 1", id, x, y))
     End Sub
 
-    Public Function WaitForExit(ByVal program As Process, Optional ByVal seconds As Integer = 30) As Boolean
-        Dim deadline As Date = Now.AddSeconds(seconds)
+    Public Function WaitForExit(ByVal program As Process) As Boolean
+        Dim deadline As Date = Now.AddSeconds(30)
         Do Until program.HasExited OrElse Now > deadline
             Ui.Pump(5)
         Loop
