@@ -146,11 +146,7 @@ Public Class Form9
 #End Region
 
 #Region "载入处理"
-    ''' <summary>
-    ''' The grid value is converted to Integer when it is passed in, so a waybill number must be
-    ''' numeric and fit in Int32. The query then matches its decimal text.
-    ''' </summary>
-    Public Sub LoadKD(ByVal IndexOfKD As Integer, ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Sub LoadKD(ByVal IndexOfKD As String, ByVal sender As Object, ByVal e As System.EventArgs)
         '数据载入
         Dim connStr As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppPath & "/mdb/KD print.mdb"
         Dim conn As New OleDbConnection(connStr)

@@ -30,7 +30,7 @@ Public Class WindowTests
                    SaveWaybill(w, "1001", "李四")
                    SaveWaybill(w, "2001", "李四")
                    w.meuYTO.PerformClick()
-                   SaveWaybill(w, "1002", "王五")
+                   SaveWaybill(w, "100212345678", "王五")
                    w.meuSTO.PerformClick()
                    Ui.Messages.Clear()
                    w.CmdKDManage.PerformClick()
@@ -46,7 +46,7 @@ Public Class WindowTests
                    Next
                    m.ComboBox1.Text = "快递单号"
                    m.TextBox1.Text = "100"
-                   Assert.Equal({"1001", "1002"}, m.DataGrid2.Rows.Cast(Of DataGridViewRow).Take(2).Select(Function(r) CStr(r.Cells(0).Value)))
+                   Assert.Equal({"1001", "100212345678"}, m.DataGrid2.Rows.Cast(Of DataGridViewRow).Take(2).Select(Function(r) CStr(r.Cells(0).Value)))
 
                    Pick(m.DataGrid2, 2)
                    m.Button2.PerformClick()
@@ -61,7 +61,7 @@ Public Class WindowTests
                    Pick(m.DataGrid2, 1)
                    m.Button1.PerformClick()
                    Assert.True(w.meuYTO.Checked)
-                   Assert.Equal({"1002", "王五"}, {w.KDNumber.Text, w.ToName.Text})
+                   Assert.Equal({"100212345678", "王五"}, {w.KDNumber.Text, w.ToName.Text})
                    Assert.True(m.IsDisposed)
 
                    w.CmdKDManage.PerformClick()
