@@ -178,8 +178,8 @@ Partial Public Class Form7
             For I = 1 To KDCount
                 ' Recipient keys must be built the same way here and when saving, or repeat
                 ' recipients are never found.
-                If (GetSetting(AppExeName, "KDdata", "Name" & Format(Str(I), "0000"), "") = "") Then
-                ElseIf (GetSetting(AppExeName, "KDdata", "Name" & Format(Str(I), "0000"), "") = Trim(ToName.Text)) Then
+                If (GetSetting(AppExeName, "KDdata", "Name" & Format(I, "0000"), "") = "") Then
+                ElseIf (GetSetting(AppExeName, "KDdata", "Name" & Format(I, "0000"), "") = Trim(ToName.Text)) Then
                     IsFind = 1
                     Exit For
                 End If
@@ -264,7 +264,7 @@ Partial Public Class Form7
         Printer.EndDoc()
         ' The count and the name are stored only after the page has been sent.
         KDCount = KDCount + 1
-        SaveSetting(AppExeName, "KDdata", "Name" & Format(Str(KDCount), "0000"), Trim(ToName.Text))
+        SaveSetting(AppExeName, "KDdata", "Name" & Format(KDCount, "0000"), Trim(ToName.Text))
         SaveSetting(AppExeName, "KDdata", "KDCount", KDCount)
         If Trim(KDNumber.Text) <> "" Then
             ' If the clipboard fails, a message is shown and control returns to L0, so the last

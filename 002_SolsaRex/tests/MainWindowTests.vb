@@ -303,6 +303,11 @@ Public Class MainWindowTests
                    Assert.Equal("李四", SolsaRex.ModNormal.getINIdata(Path.Combine(Ui.Output, "LastGood.ini"), "收件人姓名"))
                    Assert.Empty(Ui.Messages)
 
+                   w.ToName.Text = "王五"
+                   w.DataGrid1.Visible = False
+                   w.CmdPrintKD.PerformClick()
+                   w.ToName.Text = "李四"
+                   w.DataGrid1.Visible = False
                    w.ToCall0.Text = ""
                    Ui.Answers.Enqueue(MsgBoxResult.No)
                    w.CmdPrintKD.PerformClick()
@@ -310,11 +315,11 @@ Public Class MainWindowTests
                    Ui.Answers.Enqueue(MsgBoxResult.No)
                    w.meuPrintKD.PerformClick()
                    Assert.Equal({"提示：收件人联系电话没有填写！快递可能会无法准确投递，你确定要继续打印吗？", "发件人[李四]今天您已经发过件给他/她了！您确认有多个快递需要发给他/她吗？"}, Ui.Messages)
-                   Assert.Single(Ui.Printed())
+                   Assert.Equal(2, Ui.Printed().Count)
                    Ui.Answers.Enqueue(MsgBoxResult.Yes)
                    w.CmdPrintKD.PerformClick()
-                   Assert.Equal(2, Ui.Printed().Count)
-                   Assert.Equal("2", GetSetting(SolsaRex.ModNormal.AppExeName, "KDdata", "KDCount", ""))
+                   Assert.Equal(3, Ui.Printed().Count)
+                   Assert.Equal("3", GetSetting(SolsaRex.ModNormal.AppExeName, "KDdata", "KDCount", ""))
                End Sub)
     End Sub
 
