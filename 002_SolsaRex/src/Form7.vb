@@ -51,13 +51,13 @@ Partial Public Class Form7
     '调整窗口和控件大小
     Private Const PrintWidthRate As Single = 0.909
     Private Const PrintHeightRate As Single = 0.916
-    Private CurrFontSizeRate As Single
+    Friend CurrFontSizeRate As Single
     ''' <summary>
     ''' FontStyle is a flags enumeration, so the bold and italic settings can be combined with Or
     ''' into one style; a field that is never set stays at zero, which is FontStyle.Regular.
     ''' </summary>
-    Private CurrFontBold As FontStyle
-    Private CurrFontItalic As FontStyle
+    Friend CurrFontBold As FontStyle
+    Friend CurrFontItalic As FontStyle
     Private FormAutoSizeRate As Single
     Private FromHeightIncForWin7 As Integer
     Private OldMenu As Integer

@@ -209,6 +209,10 @@ Public Class Form95
                 tempControl.Font = New Font(tempControl.Font.Name, tempSize * FontSizeRate, FontBold Or FontItalic)
             End If
         Next
+        ' Form7 builds the fonts of the next carrier's template from these.
+        Form7.CurrFontSizeRate = FontSizeRate
+        Form7.CurrFontBold = FontBold
+        Form7.CurrFontItalic = FontItalic
         SaveSetting(AppExeName, "Setting", "FontSize", CStr(Combo2.SelectedIndex))
         SaveSetting(AppExeName, "Setting", "FontBold", CStr(IIf(ChkFontBold.Checked, "1", "0")))
         SaveSetting(AppExeName, "Setting", "FontItalic", CStr(IIf(ChkFontItalic.Checked, "1", "0")))

@@ -218,6 +218,9 @@ Public Class WindowTests
                    Ui.Invoke(nextStart, "Form7_Load", nextStart, EventArgs.Empty)
                    Assert.Equal(size * 1.2F, nextStart.ToName.Font.Size, 1)
                    Assert.True(nextStart.ToName.Font.Bold)
+                   w.meuEMS.PerformClick()
+                   Assert.Equal(size * 1.2F, w.ToName.Font.Size, 1)
+                   Assert.True(w.ToName.Font.Bold)
                    w.CmdOption.PerformClick()
                    o = Forms.Form95
                    Assert.Equal(2, o.Combo2.SelectedIndex)
