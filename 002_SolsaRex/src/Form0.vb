@@ -159,7 +159,8 @@ RegCodeInvild:
     End Sub
     Private Sub internet_DownloadProgressChanged(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs) Handles internet.DownloadProgressChanged
         Dim Percent As Integer
-        Percent = (e.BytesReceived / e.TotalBytesToReceive) * 100
+        ' A server that does not send the length gives -1 as the total; the percent then stays 0.
+        If e.TotalBytesToReceive > 0 Then Percent = (e.BytesReceived / e.TotalBytesToReceive) * 100
         ProgressBar1.Value = Percent
         LblPercent.Text = Percent & "%"
         If Percent < 100 Then

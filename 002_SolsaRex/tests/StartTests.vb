@@ -37,6 +37,41 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub OnlineStartDownloadsTheUpdaterThenShowsTheLicenceDialog()
+        Ui.Run(Sub()
+                   Dim free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+                   free.Start()
+                   Dim address As String = "http://127.0.0.1:" & CType(free.LocalEndpoint, Net.IPEndPoint).Port & "/"
+                   free.Stop()
+                   Using copy As New ProgramCopy, server As New Net.HttpListener, finish As New Threading.ManualResetEventSlim
+                       server.Prefixes.Add(address)
+                       server.Start()
+                       ' A response of unknown length, as a server that sends it in chunks gives; the
+                       ' rest follows once the start window has shown the progress.
+                       server.BeginGetContext(Sub(result)
+                                                  Dim context = server.EndGetContext(result)
+                                                  context.Response.SendChunked = True
+                                                  context.Response.OutputStream.Write({77, 90}, 0, 2)
+                                                  context.Response.OutputStream.Flush()
+                                                  finish.Wait(60000)
+                                                  context.Response.OutputStream.Write({0}, 0, 1)
+                                                  context.Response.Close()
+                                              End Sub, Nothing)
+                       File.WriteAllText(Path.Combine(copy.Folder, "update.ini"), "StartUpVersion=1.0.0.5" & vbCrLf & "HttpPath=" & address & vbCrLf)
+                       copy.Seed("UsePreInternetStatus", "1", "PreInternetStatus", "1")
+                       copy.Start("-Normal")
+                       Try
+                           Assert.NotNull(copy.Window("正在更新StartUp.exe..."))
+                       Finally
+                           finish.Set()
+                       End Try
+                       Assert.NotNull(copy.Window("软件未注册"))
+                       Assert.Equal(New Byte() {77, 90, 0}, File.ReadAllBytes(Path.Combine(copy.Folder, "StartUp.exe")))
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub UnregisteredDialogContinuesIntoTheMainWindowOrExits()
         Ui.Run(Sub()
                    Using copy As New ProgramCopy
