@@ -96,6 +96,12 @@ Namespace System.Data.OleDb
             Return DirectCast(Rows(Position)(ordinal), String)
         End Function
 
+        Default Public ReadOnly Property Item(ByVal ordinal As Integer) As Object
+            Get
+                Return Rows(Position)(ordinal)
+            End Get
+        End Property
+
         Public Function GetInt32(ByVal ordinal As Integer) As Integer
             Return Convert.ToInt32(Rows(Position)(ordinal))
         End Function

@@ -82,6 +82,12 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
             End Get
         End Property
 
+        Public ReadOnly Property Count As Integer
+            Get
+                Return Devices.Count
+            End Get
+        End Property
+
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return Devices.GetEnumerator()
         End Function

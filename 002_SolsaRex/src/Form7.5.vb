@@ -144,10 +144,11 @@ Partial Public Class Form7
 
         strTemp = GetSetting(AppExeName, "Setting", "CurrPrinter", "")
         If strTemp <> "" Then
-            ' Try the saved index first and use it only if the name there still matches; otherwise
-            ' scan all printers by name. If no name matches, Printer is left as it was.
+            ' Try the saved index first and use it only if it still exists and the name there still
+            ' matches; otherwise scan all printers by name. If no name matches, Printer is left as
+            ' it was.
             i = Val(GetSetting(AppExeName, "Setting", "CurrPrinterIndex", "0"))
-            If strTemp = Printers.Item(i).DeviceName Then
+            If i < Printers.Count AndAlso strTemp = Printers.Item(i).DeviceName Then
                 Printer = Printers.Item(i)
             Else
                 i = 0
@@ -173,7 +174,7 @@ Partial Public Class Form7
         ' Register the browser extension silently, only when it is not registered yet and the DLL
         ' is present.
         If IsRegister("IEext.IEExtension") = 0 AndAlso Dir(AppPath & "\IEext.dll") <> "" Then
-            Shell("regsvr32.exe /s IEext.dll", vbNormalNoFocus)
+            Shell("regsvr32.exe /s """ & AppPath & "\IEext.dll""", vbNormalNoFocus)
         End If
         ' Major version 6 and above only blanks the copy-address menu entry when it exists;
         ' earlier versions create it and point it at the local htm page.
@@ -259,12 +260,12 @@ Partial Public Class Form7
             While objReader2.Read()
                 ' Set to 0 before the sender boxes are filled, and left at 0 afterwards.
                 fgAutoComplete = 0
-                ' Columns are read by position 1–6, so SendAddr must keep its column order, and
-                ' each of these columns must hold text; GetString throws on a null.
-                FromName.Text = objReader2.GetString(1)
-                FromCity.Text = objReader2.GetString(2)
-                FromCompany.Text = objReader2.GetString(3)
-                pathAddr.SetFullAddr(objReader2.GetString(4))
+                ' Columns are read by position 1–6, so SendAddr must keep its column order; an empty
+                ' (null) column gives "".
+                FromName.Text = objReader2(1).ToString
+                FromCity.Text = objReader2(2).ToString
+                FromCompany.Text = objReader2(3).ToString
+                pathAddr.SetFullAddr(objReader2(4).ToString)
                 ' Mode 1 splits the address over four boxes, mode 0 over two.
                 If FromAddr2.Visible = True And FromAddr3.Visible = True Then
                     pathAddr.SetAddrMode(1)
@@ -277,8 +278,8 @@ Partial Public Class Form7
                     FromAddr0.Text = pathAddr.GetAddr0
                     FromAddr1.Text = pathAddr.GetAddr1
                 End If
-                FromCall0.Text = objReader2.GetString(5)
-                FromCall1.Text = objReader2.GetString(6)
+                FromCall0.Text = objReader2(5).ToString
+                FromCall1.Text = objReader2(6).ToString
             End While
         End If
         objReader2.Close()

@@ -322,12 +322,11 @@ errhandler:
 
                 '循环读取每一行
                 Do While MyReader.Read()
-                    ' Ordinals 2 to 6 depend on the SendAddr column order. GetString throws if a
-                    ' field is NULL.
-                    FromCity.Text = MyReader.GetString(2)
-                    FromCompany.Text = MyReader.GetString(3)
+                    ' Ordinals 2 to 6 depend on the SendAddr column order. A NULL field gives "".
+                    FromCity.Text = MyReader(2).ToString
+                    FromCompany.Text = MyReader(3).ToString
 
-                    pathAddr.SetFullAddr(MyReader.GetString(4))
+                    pathAddr.SetFullAddr(MyReader(4).ToString)
                     ' With both extra address boxes visible, the full address is split into four
                     ' parts; otherwise it is split into two.
                     If FromAddr2.Visible = True And FromAddr3.Visible = True Then
@@ -342,8 +341,8 @@ errhandler:
                         FromAddr1.Text = pathAddr.GetAddr1()
                     End If
 
-                    FromCall0.Text = MyReader.GetString(5)
-                    FromCall1.Text = MyReader.GetString(6)
+                    FromCall0.Text = MyReader(5).ToString
+                    FromCall1.Text = MyReader(6).ToString
                 Loop
                 DataGrid1.Visible = False
             End If
@@ -396,7 +395,7 @@ errhandler:
             '循环读取每一行
             Do While MyReader.Read()
 
-                DataGrid1.Rows.Add(MyReader.GetString(0), MyReader.GetString(1), MyReader.GetString(2), MyReader.GetString(3), MyReader.GetString(4), MyReader.GetString(5), MyReader.GetString(6))
+                DataGrid1.Rows.Add(MyReader(0).ToString, MyReader(1).ToString, MyReader(2).ToString, MyReader(3).ToString, MyReader(4).ToString, MyReader(5).ToString, MyReader(6).ToString)
 
             Loop
 
@@ -456,11 +455,11 @@ errhandler:
 
                     ' Ordinals 2 to 6 follow the RecipientsAddr column order, the same layout that
                     ' is read from SendAddr.
-                    ToCity.Text = MyReader.GetString(2)
-                    ToCompany.Text = MyReader.GetString(3)
+                    ToCity.Text = MyReader(2).ToString
+                    ToCompany.Text = MyReader(3).ToString
 
 
-                    pathAddr.SetFullAddr(MyReader.GetString(4))
+                    pathAddr.SetFullAddr(MyReader(4).ToString)
                     If ToAddr2.Visible = True And ToAddr3.Visible = True Then
                         pathAddr.SetAddrMode(1)
                         ToAddr0.Text = pathAddr.GetAddr0()
@@ -473,8 +472,8 @@ errhandler:
                         ToAddr1.Text = pathAddr.GetAddr1()
                     End If
 
-                    ToCall0.Text = MyReader.GetString(5)
-                    ToCall1.Text = MyReader.GetString(6)
+                    ToCall0.Text = MyReader(5).ToString
+                    ToCall1.Text = MyReader(6).ToString
 
                 Loop
                 DataGrid1.Visible = False
@@ -521,7 +520,7 @@ errhandler:
             '循环读取每一行
             Do While MyReader.Read()
 
-                DataGrid1.Rows.Add(MyReader.GetString(0), MyReader.GetString(1), MyReader.GetString(2), MyReader.GetString(3), MyReader.GetString(4), MyReader.GetString(5), MyReader.GetString(6))
+                DataGrid1.Rows.Add(MyReader(0).ToString, MyReader(1).ToString, MyReader(2).ToString, MyReader(3).ToString, MyReader(4).ToString, MyReader(5).ToString, MyReader(6).ToString)
 
             Loop
             '关闭所有

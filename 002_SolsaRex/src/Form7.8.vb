@@ -163,9 +163,11 @@ Partial Public Class Form7
             '--如果查询阅读器中有找到记录
             '--更新发件人信息
             If DataReader1.HasRows Then
+                DataReader1.Close()
                 ' Answering No leaves the existing sender row untouched.
                 If MsgBox("发件人『" & Trim(FromCompany.Text) & " - " & Trim(FromName.Text) & "』已存在，你确定要更新该发件人的信息吗？" _
     , MsgBoxStyle.YesNo, "提示") = vbNo Then
+                    conn.Close()
                     Exit Sub
                 End If
 
@@ -190,6 +192,7 @@ Partial Public Class Form7
                 Comm1.ExecuteNonQuery()
                 MsgBox("发件人更新完毕!")
             Else
+                DataReader1.Close()
                 ' A new sender takes the highest existing 编号 plus one.
                 strSQL = "SELECT * FROM SendAddr"
                 Comm1 = New OleDbCommand(strSQL, conn)           '创建命令对象
@@ -204,6 +207,7 @@ Partial Public Class Form7
                         maxNum = Int(DataReader1.GetString(0))
                     End If
                 Loop
+                DataReader1.Close()
 
                 Dim recordNum As Integer
                 recordNum = maxNum + 1
@@ -216,9 +220,9 @@ Partial Public Class Form7
                 Comm1 = New OleDbCommand(strSQL, conn)
                 ' The number is written back as text, the form the scan above parses.
                 Comm1.Parameters.AddWithValue("?", CStr(recordNum))
-                Comm1.Parameters.AddWithValue("?", FromName.Text)
+                Comm1.Parameters.AddWithValue("?", Trim(FromName.Text))
                 Comm1.Parameters.AddWithValue("?", FromCity.Text)
-                Comm1.Parameters.AddWithValue("?", FromCompany.Text)
+                Comm1.Parameters.AddWithValue("?", Trim(FromCompany.Text))
                 Comm1.Parameters.AddWithValue("?", fromAddrS)
                 Comm1.Parameters.AddWithValue("?", FromCall0.Text)
                 Comm1.Parameters.AddWithValue("?", FromCall1.Text)
@@ -287,9 +291,11 @@ Partial Public Class Form7
             '--如果查询阅读器中有找到记录
             '--更新收件人信息
             If DataReader1.HasRows Then
+                DataReader1.Close()
                 ' Answering No leaves the existing recipient row untouched.
                 If MsgBox("收件人『" & Trim(ToCompany.Text) & " - " & Trim(ToName.Text) & "』已存在，你确定要更新该收件人的信息吗？" _
     , MsgBoxStyle.YesNo, "提示") = vbNo Then
+                    conn.Close()
                     Exit Sub
                 End If
 
@@ -314,6 +320,7 @@ Partial Public Class Form7
                 Comm1.ExecuteNonQuery()
                 MsgBox("收件人更新完毕!")
             Else
+                DataReader1.Close()
                 ' A new recipient takes the highest existing 编号 plus one.
                 strSQL = "SELECT * FROM RecipientsAddr"
                 Comm1 = New OleDbCommand(strSQL, conn)           '创建命令对象
@@ -327,6 +334,7 @@ Partial Public Class Form7
                         maxNum = Int(DataReader1.GetString(0))
                     End If
                 Loop
+                DataReader1.Close()
 
                 Dim recordNum As Integer
                 recordNum = maxNum + 1
@@ -337,9 +345,9 @@ Partial Public Class Form7
 
                 Comm1 = New OleDbCommand(strSQL, conn)
                 Comm1.Parameters.AddWithValue("?", CStr(recordNum))
-                Comm1.Parameters.AddWithValue("?", ToName.Text)
+                Comm1.Parameters.AddWithValue("?", Trim(ToName.Text))
                 Comm1.Parameters.AddWithValue("?", ToCity.Text)
-                Comm1.Parameters.AddWithValue("?", ToCompany.Text)
+                Comm1.Parameters.AddWithValue("?", Trim(ToCompany.Text))
                 Comm1.Parameters.AddWithValue("?", toaddrS)
                 Comm1.Parameters.AddWithValue("?", ToCall0.Text)
                 Comm1.Parameters.AddWithValue("?", ToCall1.Text)
@@ -405,9 +413,11 @@ Partial Public Class Form7
             '--如果查询阅读器中有找到记录
             '--更新快递单信息
             If DataReader1.HasRows Then
+                DataReader1.Close()
                 ' Answering No leaves the existing waybill untouched.
                 If MsgBox("快递单『" & fromCompany & " - " & Trim(KDNumber.Text) & "』已存在，你确定要更新该快递单的信息吗？" _
     , MsgBoxStyle.YesNo, "提示") = vbNo Then
+                    conn.Close()
                     Exit Sub
                 End If
 
@@ -440,12 +450,12 @@ Partial Public Class Form7
                          "代收金额=?, " & _
                          "付款方式=?, " & _
                          "备注=? " & _
-                         "WHERE 快递单号=?"
+                         "WHERE 快递单号=? and 快递公司=?"
 
 
-                ' There are twenty-nine values: the twenty-eight SET columns in order, then the
-                ' waybill number for WHERE. The WHERE matches on the number alone, so the courier
-                ' company in the row is rewritten along with everything else.
+                ' There are thirty values: the twenty-eight SET columns in order, then the waybill
+                ' number and the courier company for WHERE, the same pair the lookup matched, so a
+                ' waybill of another courier with the same number is left alone.
                 Comm1 = New OleDbCommand(strSQL, conn)
                 Comm1.Parameters.AddWithValue("?", If(GetKDCrop(), ""))
                 Comm1.Parameters.AddWithValue("?", SendTime0.Text)
@@ -481,9 +491,11 @@ Partial Public Class Form7
                 ' A blank remark is saved as 无, so 备注 is never empty.
                 Comm1.Parameters.AddWithValue("?", IIf(Trim(Remark.Text) = "", "无", Trim(Remark.Text)))
                 Comm1.Parameters.AddWithValue("?", Trim(KDNumber.Text))
+                Comm1.Parameters.AddWithValue("?", If(fromCompany, ""))
                 Comm1.ExecuteNonQuery()
                 MsgBox("快递单更新完毕!")
             Else
+                DataReader1.Close()
                 '保存快递单
                 strSQL = "Insert Into ListOfKD (" & _
                                                  "快递单号,快递公司,年,月,日,时," & _
@@ -501,9 +513,9 @@ Partial Public Class Form7
 
 
                 ' There are twenty-nine values, in the same order as the column list above. The
-                ' waybill number is stored as typed, not trimmed.
+                ' waybill number is stored trimmed, as the lookups match it.
                 Comm1 = New OleDbCommand(strSQL, conn)
-                Comm1.Parameters.AddWithValue("?", KDNumber.Text)
+                Comm1.Parameters.AddWithValue("?", Trim(KDNumber.Text))
                 Comm1.Parameters.AddWithValue("?", If(GetKDCrop(), ""))
                 Comm1.Parameters.AddWithValue("?", SendTime0.Text)
                 Comm1.Parameters.AddWithValue("?", SendTime1.Text)

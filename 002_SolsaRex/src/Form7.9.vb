@@ -105,7 +105,7 @@ Partial Public Class Form7
             Exit Sub
         End If
         ' A current row at the uncounted last index is rejected.
-        If DataGrid1.CurrentRow Is Nothing Or DataGrid1.CurrentRow.Index > (RowsCount - 1) Then
+        If DataGrid1.CurrentRow Is Nothing OrElse DataGrid1.CurrentRow.Index > (RowsCount - 1) Then
             MsgBox("没有选中" & IIf(fgSendOrReceiver = 1, "发", "收") & "件人!")
             Exit Sub
         End If
@@ -128,13 +128,13 @@ Partial Public Class Form7
         CommandSentence.Parameters.AddWithValue("?", DataGrid1.CurrentRow.Cells(0).Value.ToString())
         KDData = CommandSentence.ExecuteReader
         ' Columns are read by ordinal: 1 name, 2 city, 3 company, 4 full address, 5 and 6 phones.
-        ' GetString throws on DBNull, so these columns must hold text.
+        ' A DBNull column gives "".
         While (KDData.Read)
             If fgSendOrReceiver = 1 Then
-                FromName.Text = KDData.GetString(1)
-                FromCity.Text = KDData.GetString(2)
-                FromCompany.Text = KDData.GetString(3)
-                pathAddr.SetFullAddr(KDData.GetString(4))
+                FromName.Text = KDData(1).ToString
+                FromCity.Text = KDData(2).ToString
+                FromCompany.Text = KDData(3).ToString
+                pathAddr.SetFullAddr(KDData(4).ToString)
                 ' The address is split four ways only when both extra address boxes are shown;
                 ' otherwise it is split into two boxes. The mode is set after SetFullAddr for each
                 ' record.
@@ -149,13 +149,13 @@ Partial Public Class Form7
                     FromAddr0.Text = pathAddr.GetAddr0()
                     FromAddr1.Text = pathAddr.GetAddr1()
                 End If
-                FromCall0.Text = KDData.GetString(5)
-                FromCall1.Text = KDData.GetString(6)
+                FromCall0.Text = KDData(5).ToString
+                FromCall1.Text = KDData(6).ToString
             Else
-                ToName.Text = KDData.GetString(1)
-                ToCity.Text = KDData.GetString(2)
-                ToCompany.Text = KDData.GetString(3)
-                pathAddr.SetFullAddr(KDData.GetString(4))
+                ToName.Text = KDData(1).ToString
+                ToCity.Text = KDData(2).ToString
+                ToCompany.Text = KDData(3).ToString
+                pathAddr.SetFullAddr(KDData(4).ToString)
                 If ToAddr2.Visible And ToAddr3.Visible Then
                     pathAddr.SetAddrMode(1)
                     ToAddr0.Text = pathAddr.GetAddr0()
@@ -167,8 +167,8 @@ Partial Public Class Form7
                     ToAddr0.Text = pathAddr.GetAddr0()
                     ToAddr1.Text = pathAddr.GetAddr1()
                 End If
-                ToCall0.Text = KDData.GetString(5)
-                ToCall1.Text = KDData.GetString(6)
+                ToCall0.Text = KDData(5).ToString
+                ToCall1.Text = KDData(6).ToString
             End If
         End While
         KDData.Close()
@@ -193,7 +193,7 @@ Partial Public Class Form7
             MsgBox("没有可供选择的快递单！", MsgBoxStyle.OkOnly, "提示")
             Exit Sub
         End If
-        If DataGrid2.CurrentRow Is Nothing Or DataGrid2.CurrentRow.Index > (RowsCount - 1) Then
+        If DataGrid2.CurrentRow Is Nothing OrElse DataGrid2.CurrentRow.Index > (RowsCount - 1) Then
             MsgBox("没有选中要打开的快递单!")
             Exit Sub
         End If
@@ -344,7 +344,7 @@ Partial Public Class Form7
         FileOpen(1, AppPath & "\temp2.txt", OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
         Dim tempStr As String
         Dim tempRest As String
-        Do
+        Do Until EOF(1)
             tempInfo = LineInput(1)
             ' When the line contains "确认收货", the dot is searched for only after that text, so an
             ' earlier dot on the line is ignored.
@@ -374,7 +374,7 @@ Partial Public Class Form7
                 End If
             End If
             ProductName = ProductName & tempInfo & vbNewLine
-        Loop Until EOF(1)
+        Loop
         FileClose(1)
         ' The temp file is deleted only after FileClose, because the file is still held open until
         ' then.

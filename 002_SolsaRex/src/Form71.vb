@@ -15,10 +15,10 @@ Public Class Form71
         End If
         For Each fVar In Form7.Controls
             If fVar.Tag = "ui" Then
-                Index = InStr(Temp, fVar.Name)
-                ' A name counts only when "{" or "," comes right before it, so a control name that
-                ' merely ends another name in the list is not picked up.
-                If Index > 0 AndAlso (Mid(Temp, Index - 1, 1) = "{" OrElse Mid(Temp, Index - 1, 1) = ",") Then
+                ' A name counts only when it stands whole between the list's "{", "," and "}", so a
+                ' control name that is only part of another name in the list is not picked up.
+                Index = InStr(Replace(Replace(Temp, "{", ","), "}", ","), "," & fVar.Name & ",")
+                If Index > 0 Then
                     CheckedListBox1.Items.Add(fVar.Name)
                     If Trim(getINIdata(Form7.CurrIniFile, fVar.Name & ".Visable")) = "True" Then
                         EndIndex = CheckedListBox1.Items.Count - 1

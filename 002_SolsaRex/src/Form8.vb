@@ -195,6 +195,10 @@ Public Class Form8
                 End Select
             End If
 
+            ' The parked ASCII commas are turned back in the name and the address.
+            TB_n_name = TB_n_name.Replace("；", ",")
+            TBADDR = TBADDR.Replace("；", ",")
+
             With Form7
 
                 .fgAutoComplete = 0
@@ -283,8 +287,9 @@ Public Class Form8
         Exit Sub
 
 ' Reached on any runtime error, including Input reading past the end of temp.txt when fields are
-' missing.
+' missing; temp.txt is closed so the next import can open it again.
 L1:
+        FileClose(1)
         MsgBox("地址格式错误！如有疑问，请参考使用说明~~~", , "提示")
 
     End Sub

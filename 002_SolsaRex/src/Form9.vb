@@ -94,11 +94,12 @@ Public Class Form9
         Dim connStr As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppPath & "/mdb/KD print.mdb"
         Dim conn As New OleDbConnection(connStr)
         conn.Open()
-        ' Every database row with this waybill number is deleted, but only the one selected grid
-        ' row is removed.
-        Dim selStr As String = "DELETE FROM ListOfKD WHERE 快递单号=?"
+        ' The database row with this waybill number and courier is deleted, the one the selected
+        ' grid row shows.
+        Dim selStr As String = "DELETE FROM ListOfKD WHERE 快递单号=? and 快递公司=?"
         Dim adapter As New OleDbCommand(selStr, conn)
         adapter.Parameters.AddWithValue("?", Me.DataGrid2.CurrentRow.Cells(0).Value.ToString)
+        adapter.Parameters.AddWithValue("?", Me.DataGrid2.CurrentRow.Cells(1).Value.ToString)
         adapter.ExecuteNonQuery()
         conn.Close()
 
@@ -124,20 +125,20 @@ Public Class Form9
         End If
 
         Button3.Enabled = False
-        ' Each pass deletes the current row; the grid then moves the current row on, and the loop
-        ' ends when only the blank new-entry row remains. A new connection is opened for every
-        ' row.
+        ' Each pass deletes the first row shown, and the loop ends when only the blank new-entry row
+        ' remains. A new connection is opened for every row.
         Do While Me.DataGrid2.Rows.Count - 1 > 0
             Dim connStr As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppPath & "/mdb/KD print.mdb"
             Dim conn As New OleDbConnection(connStr)
             conn.Open()
-            Dim selStr As String = "DELETE FROM ListOfKD WHERE 快递单号=?"
+            Dim selStr As String = "DELETE FROM ListOfKD WHERE 快递单号=? and 快递公司=?"
             Dim adapter As New OleDbCommand(selStr, conn)
-            adapter.Parameters.AddWithValue("?", Me.DataGrid2.CurrentRow.Cells(0).Value.ToString)
+            adapter.Parameters.AddWithValue("?", Me.DataGrid2.Rows(0).Cells(0).Value.ToString)
+            adapter.Parameters.AddWithValue("?", Me.DataGrid2.Rows(0).Cells(1).Value.ToString)
             adapter.ExecuteNonQuery()
             conn.Close()
 
-            Me.DataGrid2.Rows.Remove(DataGrid2.CurrentRow)
+            Me.DataGrid2.Rows.Remove(DataGrid2.Rows(0))
             Me.DataGrid2.Refresh()
         Loop
         Button3.Enabled = True

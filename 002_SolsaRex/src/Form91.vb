@@ -28,9 +28,8 @@ Public Class Form91
         objReader = objCmd.ExecuteReader()
 
         Do While objReader.Read()
-            ' GetString is used for all seven columns, so every SendAddr column must be text and
-            ' non-null. A null value throws at this point.
-            DataGrid1.Rows.Add(New Object() {objReader.GetString(0), objReader.GetString(1), objReader.GetString(2), objReader.GetString(3), objReader.GetString(4), objReader.GetString(5), objReader.GetString(6)})
+            ' All seven columns are shown as text; a null value shows as "".
+            DataGrid1.Rows.Add(New Object() {objReader(0).ToString, objReader(1).ToString, objReader(2).ToString, objReader(3).ToString, objReader(4).ToString, objReader(5).ToString, objReader(6).ToString})
         Loop
 
         ' "0" is the value meaning no default sender; Button5 writes it back. When no record
@@ -41,7 +40,7 @@ Public Class Form91
         objCmd.Parameters.AddWithValue("@编号", defsender)
         objReader = objCmd.ExecuteReader()
         Do While objReader.Read()
-            DataGrid2.Rows.Add(New Object() {objReader.GetString(0), objReader.GetString(1), objReader.GetString(2), objReader.GetString(3), objReader.GetString(4), objReader.GetString(5), objReader.GetString(6)})
+            DataGrid2.Rows.Add(New Object() {objReader(0).ToString, objReader(1).ToString, objReader(2).ToString, objReader(3).ToString, objReader(4).ToString, objReader(5).ToString, objReader(6).ToString})
         Loop
 
         objReader.Close()
@@ -77,7 +76,7 @@ Public Class Form91
 
         ' Indexes above rowCounts - 1 belong to the blank new-record row, which has no saved
         ' sender behind it.
-        If DataGrid1.CurrentRow Is Nothing Or DataGrid1.CurrentRow.Index > (rowCounts - 1) Then
+        If DataGrid1.CurrentRow Is Nothing OrElse DataGrid1.CurrentRow.Index > (rowCounts - 1) Then
             MsgBox("没有选中要删除的发件人！")
             Exit Sub
         End If
@@ -108,7 +107,7 @@ Public Class Form91
             MsgBox("没有可供选择的发件人！")
             Exit Sub
         End If
-        If DataGrid1.CurrentRow Is Nothing Or DataGrid1.CurrentRow.Index > (rowCounts - 1) Then
+        If DataGrid1.CurrentRow Is Nothing OrElse DataGrid1.CurrentRow.Index > (rowCounts - 1) Then
             MsgBox("没有选中要设定的发件人!")
             Exit Sub
         End If
@@ -156,7 +155,7 @@ Public Class Form91
             Exit Sub
         End If
 
-        If DataGrid1.CurrentRow Is Nothing Or DataGrid1.CurrentRow.Index > (rowCounts - 1) Then
+        If DataGrid1.CurrentRow Is Nothing OrElse DataGrid1.CurrentRow.Index > (rowCounts - 1) Then
             MsgBox("没有选中发件人!")
             Exit Sub
         End If
@@ -177,11 +176,11 @@ Public Class Form91
             With Form7
                 ' This flag is cleared before any Form7 text box is written.
                 .fgAutoComplete = 0
-                .FromName.Text = objReader.GetString(1)
-                .FromCity.Text = objReader.GetString(2)
-                .FromCompany.Text = objReader.GetString(3)
+                .FromName.Text = objReader(1).ToString
+                .FromCity.Text = objReader(2).ToString
+                .FromCompany.Text = objReader(3).ToString
 
-                pathAddr.SetFullAddr(objReader.GetString(4))
+                pathAddr.SetFullAddr(objReader(4).ToString)
 
                 ' With both extra address boxes shown, mode 1 splits the address across four
                 ' boxes. Otherwise mode 0 fills only two.
@@ -196,8 +195,8 @@ Public Class Form91
                     .FromAddr0.Text = pathAddr.GetAddr0
                     .FromAddr1.Text = pathAddr.GetAddr1
                 End If
-                .FromCall0.Text = objReader.GetString(5)
-                .FromCall1.Text = objReader.GetString(6)
+                .FromCall0.Text = objReader(5).ToString
+                .FromCall1.Text = objReader(6).ToString
             End With
         Loop
         objReader.Close()

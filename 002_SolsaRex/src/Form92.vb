@@ -25,9 +25,8 @@ Public Class Form92
         objDR = objCmd.ExecuteReader()
 
         Do While objDR.Read
-            ' Each of the first seven columns is read as text; a null or non-text value throws and
-            ' stops loading.
-            Me.DataGrid1.Rows.Add(objDR.GetString(0), objDR.GetString(1), objDR.GetString(2), objDR.GetString(3), objDR.GetString(4), objDR.GetString(5), objDR.GetString(6))
+            ' Each of the first seven columns is read as text; a null value gives "".
+            Me.DataGrid1.Rows.Add(objDR(0).ToString, objDR(1).ToString, objDR(2).ToString, objDR(3).ToString, objDR(4).ToString, objDR(5).ToString, objDR(6).ToString)
         Loop
         objDR.Close()
         objConn.Close()
@@ -109,10 +108,10 @@ Public Class Form92
         Do While objDR.Read
             With Form7
                 .fgAutoComplete = 0
-                .ToName.Text = objDR.GetString(1) 'Name
-                .ToCity.Text = objDR.GetString(2) 'City
-                .ToCompany.Text = objDR.GetString(3) '单位
-                pathAddr.SetFullAddr(objDR.GetString(4)) 'Address
+                .ToName.Text = objDR(1).ToString 'Name
+                .ToCity.Text = objDR(2).ToString 'City
+                .ToCompany.Text = objDR(3).ToString '单位
+                pathAddr.SetFullAddr(objDR(4).ToString) 'Address
                 ' The four-box layout is used only when both ToAddr2 and ToAddr3 are shown; the
                 ' mode is set before any part is read.
                 If .ToAddr2.Visible And .ToAddr3.Visible Then
@@ -126,8 +125,8 @@ Public Class Form92
                     .ToAddr0.Text = pathAddr.GetAddr0
                     .ToAddr1.Text = pathAddr.GetAddr1
                 End If
-                .ToCall0.Text = objDR.GetString(5) '电话1
-                .ToCall1.Text = objDR.GetString(6) '电话2 
+                .ToCall0.Text = objDR(5).ToString '电话1
+                .ToCall1.Text = objDR(6).ToString '电话2 
             End With
         Loop
 

@@ -28,7 +28,7 @@ ConnectErr1:
         '获取版本字符串中.号所在的位置
         s1 = My.Computer.Info.OSVersion
         s4 = InStr(s1, ".")
-        s2 = Mid(s1, s4 - 1)
+        s2 = Mid(s1, 1, s4 - 1)
         Return Val(s2)
     End Function
 

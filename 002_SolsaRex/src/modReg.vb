@@ -165,9 +165,11 @@ Module modReg
 		End If
 		Select Case lngType
 			Case REG_SZ
-				sdaGetRegEntry = strReturned
+				' A value stored with its terminating nul is returned without it.
+				sdaGetRegEntry = Left(strReturned, InStr(strReturned & vbNullChar, vbNullChar) - 1)
 			Case REG_DWORD
-				sdaGetRegEntry = "&H" & Hex(Asc(strReturned))
+				' The four bytes of the value, low byte first.
+				sdaGetRegEntry = "&H" & Hex(BitConverter.ToInt32(System.Text.Encoding.Default.GetBytes(strReturned), 0))
 			Case REG_BINARY
 				sdaGetRegEntry = strReturned
 			Case Else
@@ -251,6 +253,7 @@ lblErr:
 		lngType = REG_DWORD
 		tmpLength = 4
 		If Not (ERROR_SUCCESS = RegSetValueExA(lngKeyHandle, strValName, 0, lngType, Value, tmpLength)) Then
+			Call RegCloseKey(lngKeyHandle)
 			Exit Sub
 		End If
 		If Not (ERROR_SUCCESS = RegCloseKey(lngKeyHandle)) Then
@@ -302,6 +305,7 @@ lblErr:
 		lngType = REG_SZ
 		tmpLength = LenB(Value)
 		If Not (ERROR_SUCCESS = RegSetValueEx(lngKeyHandle, strValName, 0, lngType, Value, tmpLength)) Then
+			Call RegCloseKey(lngKeyHandle)
 			Exit Sub
 		End If
 		If Not (ERROR_SUCCESS = RegCloseKey(lngKeyHandle)) Then
@@ -361,6 +365,7 @@ lblErr:
 			lngBinary((Loop1)) = Asc(Mid(Value, Loop1, 1))
 		Next Loop1
 		If Not (ERROR_SUCCESS = RegSetValueExB(lngKeyHandle, strValName, 0, REG_BINARY, lngBinary(1), tmpLength)) Then
+			Call RegCloseKey(lngKeyHandle)
 			Exit Sub
 		End If
 		If Not (ERROR_SUCCESS = RegCloseKey(lngKeyHandle)) Then
@@ -399,9 +404,9 @@ lblErr:
 				Exit Sub
 		End Select
 		' When the open fails, for example because the key is missing, nothing is deleted and no
-		' message is shown.
+		' message is shown. The key is deleted by its path below the root.
 		If (ERROR_SUCCESS = RegOpenKeyEx(hRoot, strSubKeys, 0, KEY_WRITE, Key)) Then
-			Call RegDeleteKey(Key, strSubKeys)
+			Call RegDeleteKey(hRoot, strSubKeys)
 			Call RegCloseKey(Key)
 		End If
 	End Sub

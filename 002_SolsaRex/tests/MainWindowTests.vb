@@ -213,6 +213,7 @@ Public Class MainWindowTests
                    w.CmdSaveSender.PerformClick()
                    w.CmdSaveReceiver.PerformClick()
                    w.CmdClearAllInfo.PerformClick()
+                   Ui.Execute("INSERT INTO SendAddr VALUES ('2','张七',NULL,NULL,'北京市朝阳区建国路1号','13500000000',NULL)")
 
                    Ui.KeyPress(w, "FromName", "张"c)
                    w.FromName.Text = "张"
@@ -222,6 +223,9 @@ Public Class MainWindowTests
                    Ui.Invoke(w, "DataGrid1_CellClick", w.DataGrid1, New DataGridViewCellEventArgs(1, 0))
                    Assert.Equal({"张三", "甲公司", "浙江省杭州市西湖区", "文三路100号", "13800000000"}, {w.FromName.Text, w.FromCompany.Text, w.FromAddr0.Text, w.FromAddr1.Text, w.FromCall0.Text})
                    Assert.False(w.DataGrid1.Visible)
+                   w.FromName.Text = "张七"
+                   Ui.KeyPress(w, "FromName", ChrW(13))
+                   Assert.Equal({"", "北京市朝阳区", "建国路1号", "13500000000", ""}, {w.FromCompany.Text, w.FromAddr0.Text, w.FromAddr1.Text, w.FromCall0.Text, w.FromCall1.Text})
 
                    w.meuSTO4.PerformClick()
                    w.ToName.Text = "李四"

@@ -64,15 +64,16 @@ Public Class WindowTests
                    Assert.Equal({"100212345678", "王五"}, {w.KDNumber.Text, w.ToName.Text})
                    Assert.True(m.IsDisposed)
 
+                   SaveWaybill(w, "1003", "赵六")
                    w.CmdKDManage.PerformClick()
                    m = Forms.Form9
                    Pick(m.DataGrid2, 0)
                    m.Button2.PerformClick()
-                   Assert.Equal(3, m.DataGrid2.Rows.Count)
+                   Assert.Equal(4, m.DataGrid2.Rows.Count)
                    m.CheckBox1.Checked = True
                    m.ComboBox1.Text = "快递单号"
                    m.TextBox1.Text = "100"
-                   Pick(m.DataGrid2, 0)
+                   Pick(m.DataGrid2, 1)
                    m.Button3.PerformClick()
                    Assert.Equal({"2001"}, Ui.Rows("ListOfKD").Select(Function(r) CStr(r(0))))
                    m.Button4.PerformClick()
@@ -127,16 +128,22 @@ Public Class WindowTests
                    w.ToName.Text = "王五"
                    w.CmdSaveReceiver.PerformClick()
                    w.meuClearReceiverInfo.PerformClick()
+                   Ui.Execute("INSERT INTO RecipientsAddr VALUES ('3','赵六',NULL,'','北京市朝阳区建国路1号','13600000000',NULL)")
                    w.CmdReceiverManage.PerformClick()
                    Dim m = Forms.Form92
-                   Assert.Equal(3, m.DataGrid1.Rows.Count)
+                   Assert.Equal(4, m.DataGrid1.Rows.Count)
                    Pick(m.DataGrid1, 1)
                    m.Button2.PerformClick()
-                   Assert.Equal({"1"}, Ui.Rows("RecipientsAddr").Select(Function(r) CStr(r(0))))
+                   Assert.Equal({"1", "3"}, Ui.Rows("RecipientsAddr").Select(Function(r) CStr(r(0))))
                    Pick(m.DataGrid1, 0)
                    m.Button1.PerformClick()
                    Assert.True(m.IsDisposed)
                    Assert.Equal({"李四", "江苏省南京市鼓楼区", "中山路1号", "13900000000"}, {w.ToName.Text, w.ToAddr0.Text, w.ToAddr1.Text, w.ToCall0.Text})
+                   w.CmdReceiverManage.PerformClick()
+                   m = Forms.Form92
+                   Pick(m.DataGrid1, 1)
+                   m.Button1.PerformClick()
+                   Assert.Equal({"赵六", "", "北京市朝阳区", "建国路1号", "13600000000", ""}, {w.ToName.Text, w.ToCity.Text, w.ToAddr0.Text, w.ToAddr1.Text, w.ToCall0.Text, w.ToCall1.Text})
                End Sub)
     End Sub
 
@@ -167,6 +174,10 @@ Public Class WindowTests
                    Import(w, "浙江省杭州市西湖区文三路100号，310012，张三，1，2，3").Close()
                    Import(w, "张三，1，2，3，4，5，6").Close()
                    Assert.Equal({"ERR:0100", "ERR:0200", "ERR:0101", "ERR:0201"}, Ui.Captions)
+                   Import(w, "浙江省杭州市西湖区文三路100号").Close()
+                   Assert.Equal("地址格式错误！如有疑问，请参考使用说明~~~", Ui.Messages.Last())
+                   Assert.True(Import(w, "张三，13800000000，0571-88888888，北京市朝阳区建国路1号，100020").IsDisposed)
+                   Assert.Equal("张三", w.ToName.Text)
 
                    Dim f = Forms.Form8
                    f.Show()
@@ -194,6 +205,9 @@ Public Class WindowTests
                    Ui.Invoke(o, "Button5_Click", o, EventArgs.Empty)
                    Assert.Same(Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.Printers(0), w.Printer)
                    Assert.Equal("PNG Printer (stand-in)", GetSetting(AppExeName, "Setting", "CurrPrinter", ""))
+                   SaveSetting(AppExeName, "Setting", "CurrPrinterIndex", "1")
+                   Ui.Invoke(w, "Form7_Load", w, EventArgs.Empty)
+                   Assert.Same(Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.Printers(0), w.Printer)
 
                    w.meuOptions.PerformClick()
                    o = Forms.Form95
@@ -344,6 +358,15 @@ Public Class WindowTests
                    Ui.Invoke(w, "Form7_Load", w, EventArgs.Empty)
                    Assert.Equal(written, File.GetLastWriteTimeUtc(stored))
                    Assert.Equal(SolsaRex.ModNormal.AppPath & "\" & SolsaRex.ModNormal.AppExeName & ".exe", GetSetting(SolsaRex.ModNormal.AppExeName, "Setting", "AppPathName", ""))
+
+                   Dim other As String = "Software\Pelnotra\Test"
+                   SolsaRex.modReg.sdaCreateKey("HKEY_CURRENT_USER", other)
+                   SolsaRex.modReg.sdaSetRegValue("HKEY_CURRENT_USER", other, "count", 256)
+                   Assert.Equal("&H100", SolsaRex.modReg.sdaGetRegEntry("HKEY_CURRENT_USER", other, "count"))
+                   SolsaRex.modReg.sdaSetRegString("HKEY_CURRENT_USER", other, "name", "abc" & vbNullChar)
+                   Assert.Equal("abc", SolsaRex.modReg.sdaGetRegEntry("HKEY_CURRENT_USER", other, "name"))
+                   SolsaRex.modReg.sdaDeleteKey("HKEY_CURRENT_USER", other)
+                   Assert.False(SolsaRex.modReg.sdaTestKeyExist("HKEY_CURRENT_USER", other))
                End Sub)
     End Sub
 End Class
