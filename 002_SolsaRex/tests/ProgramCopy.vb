@@ -74,10 +74,15 @@ Friend Class ProgramCopy
         End Get
     End Property
 
-    ''' <summary>A setting as the program stored it.</summary>
-    Public Function Setting(ByVal name As String) As String
-        If Not IO.File.Exists(SettingsFile) Then Return Nothing
-        Return XDocument.Load(SettingsFile).Root.Elements("value").Where(Function(v) v.Attribute("name").Value = name).Select(Function(v) v.Value).FirstOrDefault()
+    ''' <summary>A setting as the program stored it; Mono writes the settings file a few seconds after a change, so an expected value is waited for.</summary>
+    Public Function Setting(ByVal name As String, Optional ByVal expected As String = Nothing) As String
+        Dim deadline As Date = Now.AddSeconds(10)
+        Do
+            Dim value As String = Nothing
+            If IO.File.Exists(SettingsFile) Then value = XDocument.Load(SettingsFile).Root.Elements("value").Where(Function(v) v.Attribute("name").Value = name).Select(Function(v) v.Value).FirstOrDefault()
+            If expected Is Nothing OrElse value = expected OrElse Now > deadline Then Return value
+            Ui.Pump(10)
+        Loop
     End Function
 
     ''' <summary>Settings as an earlier use of the program left them.</summary>

@@ -98,7 +98,7 @@ Public Class StartTests
                        ContinueUnregistered(copy)
                        Dim main As String = copy.Window("Ver1.")
                        Assert.NotNull(main)
-                       Assert.Equal("1", copy.Setting("NormalKDmodeInProcess"))
+                       Assert.Equal("1", copy.Setting("NormalKDmodeInProcess", "1"))
                        copy.Click(main, 788 + 44, 587 + 34)
                        Assert.True(copy.WaitForExit(program))
                        Assert.Equal("0", copy.Setting("NormalKDmodeInProcess"))
