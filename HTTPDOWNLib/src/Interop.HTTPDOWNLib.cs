@@ -52,33 +52,29 @@ namespace HTTPDOWNLib
         /// </summary>
         public int m_dwCookie;
 
-        public void OnError(int a, string b)
+        public void OnError(int nErrorCode, string pszError)
         {
             // A callback with no delegate assigned is silently dropped, so events fired before
             // anyone subscribes are lost.
             if (m_OnErrorDelegate != null)
             {
-                m_OnErrorDelegate(a, b);
+                m_OnErrorDelegate(nErrorCode, pszError);
             }
         }
 
-        /// <summary>
-        /// The parameters are, in order, task id, percentage and received bytes, as on the events
-        /// interface.
-        /// </summary>
-        public void OnProgressChange(int a, int b, int c)
+        public void OnProgressChange(int nTaskId, int nPercentage, int nRecvBytes)
         {
             if (m_OnProgressChangeDelegate != null)
             {
-                m_OnProgressChangeDelegate(a, b, c);
+                m_OnProgressChangeDelegate(nTaskId, nPercentage, nRecvBytes);
             }
         }
 
-        public void OnTaskComplate(int a)
+        public void OnTaskComplate(int nTaskId)
         {
             if (m_OnTaskComplateDelegate != null)
             {
-                m_OnTaskComplateDelegate(a);
+                m_OnTaskComplateDelegate(nTaskId);
             }
         }
 
@@ -90,11 +86,11 @@ namespace HTTPDOWNLib
             }
         }
 
-        public void OnTaskStart(int a)
+        public void OnTaskStart(int nTaskId)
         {
             if (m_OnTaskStartDelegate != null)
             {
-                m_OnTaskStartDelegate(a);
+                m_OnTaskStartDelegate(nTaskId);
             }
         }
 

@@ -28,7 +28,7 @@ namespace HTTPDOWNLib
 			// A failing HRESULT here surfaces as an exception. m_ConnectionPoint then stays null,
 			// so the next add_ call tries the lookup again.
 			m_ConnectionPointContainer.FindConnectionPoint(ref iid, out tmp);
-			m_ConnectionPoint = (IConnectionPoint)tmp;
+			m_ConnectionPoint = tmp;
 			// The list and the connection point are created and cleared together, so either both
 			// are null or both are set.
 			m_aEventSinkHelpers = new ArrayList();
