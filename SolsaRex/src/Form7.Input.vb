@@ -213,7 +213,7 @@ errhandler:
         CmdPrintKD_Click(sender, e)
     End Sub
 
-    Private Sub meuSelectPrinter_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles meuOptions.Click
+    Private Sub meuOptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles meuOptions.Click
         Form95.Show()
     End Sub
 

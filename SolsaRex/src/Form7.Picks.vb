@@ -312,7 +312,7 @@ Partial Public Class Form7
         DataGrid2.Visible = False
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdOption.Click
+    Private Sub CmdOption_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdOption.Click
         Form95.Show()
     End Sub
 

@@ -60,10 +60,10 @@ Public Class Form71
         ' before it is allocated.
         fgStartUp = 1
     End Sub
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdClose.Click
+    Private Sub CmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdClose.Click
         Me.Close()
     End Sub
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSaveSetting.Click
+    Private Sub CmdSaveSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSaveSetting.Click
         Dim fVar As Control
 
         Dim Name As String
