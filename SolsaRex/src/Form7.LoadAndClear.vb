@@ -393,7 +393,7 @@ Partial Public Class Form7
     End Sub
 
     Private Sub meuMailToMe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles meuMailToMe.Click
-        shellexecute(Me.Handle.ToInt32, "open", "mailto:author@mail.example", "", "", 5)
+        shellexecute(Me.Handle.ToInt32, "open", "mailto:author@mail.example", "", "", SW_SHOW)
     End Sub
 
     Private Sub ChkIsFile_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkIsFile.CheckedChanged

@@ -317,9 +317,8 @@ Partial Public Class Form7
     End Sub
 
     Private Sub meuOldVersion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles meuOldVersion.Click
-        ' Show command 5 is SW_SHOW. The page opens in whatever handler the shell has registered
-        ' for http links.
-        ShellExecute(Me.Handle.ToInt32, "open", "http://www.vendor.example/soft/oldversion", "", "", 5)
+        ' The page opens in whatever handler the shell has registered for http links.
+        ShellExecute(Me.Handle.ToInt32, "open", "http://www.vendor.example/soft/oldversion", "", "", SW_SHOW)
     End Sub
 
     Private Sub meuKD123_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles meuKD123.Click

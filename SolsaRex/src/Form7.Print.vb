@@ -237,13 +237,13 @@ Partial Public Class Form7
                 Printer.FontSize = ctl.Font.Size * FormAutoSizeRate
                 Printer.FontBold = ctl.Font.Bold
                 Printer.FontItalic = ctl.Font.Italic
-                ' Converts the control's pixel offset from Image1 into millimetres, then applies a
-                ' fixed horizontal factor. For example, at 96 dpi with a rate of 1, a 96 px offset
+                ' Converts the control's pixel offset from Image1 into millimetres, then applies
+                ' PrintWidthRate. For example, at 96 dpi with a rate of 1, a 96 px offset
                 ' gives 96/96*25.4*0.909 ≈ 23.09 mm, plus scale_dx.
-                Printer.CurrentX = scale_dx + (ctl.Left - Image1.Left) * FormAutoSizeRate / System.Drawing.Graphics.FromHwnd(Me.Handle).DpiX * 25.4 * 0.909F
-                ' Same conversion vertically, with its own factor: at 96 dpi, a 96 px offset gives
+                Printer.CurrentX = scale_dx + (ctl.Left - Image1.Left) * FormAutoSizeRate / System.Drawing.Graphics.FromHwnd(Me.Handle).DpiX * 25.4 * PrintWidthRate
+                ' Same conversion vertically, with PrintHeightRate: at 96 dpi, a 96 px offset gives
                 ' ≈ 23.27 mm, plus scale_dy.
-                Printer.CurrentY = scale_dy + (ctl.Top - Image1.Top) * FormAutoSizeRate / System.Drawing.Graphics.FromHwnd(Me.Handle).DpiY * 25.4 * 0.916F
+                Printer.CurrentY = scale_dy + (ctl.Top - Image1.Top) * FormAutoSizeRate / System.Drawing.Graphics.FromHwnd(Me.Handle).DpiY * 25.4 * PrintHeightRate
                 If Trim(ctl.Text) <> "" Then
                     ' KDNumber is positioned but never printed.
                     If ctl.Name <> "KDNumber" Then

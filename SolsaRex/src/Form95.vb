@@ -91,7 +91,7 @@ Public Class Form95
             ChkfgUsePreInternetStatus.Checked = CBool(GetSetting(AppExeName, "Setting", "UsePreInternetStatus", "0"))
 
             Dim strUpdateCheckRequest As String
-            strUpdateCheckRequest = GetSetting("Pelnotra KD Print", "Setting", "UpdateCheckRequest", "1")
+            strUpdateCheckRequest = GetSetting(AppExeName, "Setting", "UpdateCheckRequest", "1")
             If strUpdateCheckRequest = "0" Then
                 RadioButton1.Checked = True
             ElseIf strUpdateCheckRequest = "1" Then
