@@ -162,7 +162,7 @@ Partial Public Class Form7
         End If
 
         Dim KDCount As Integer
-        Dim RecAreaPerson As Windows.Forms.CheckBox
+        Dim ChkBox As Windows.Forms.CheckBox
 
         ' The count and the recipient names only cover the current date. On a new date the count
         ' starts again from 0.
@@ -253,8 +253,8 @@ Partial Public Class Form7
                     ' A CheckBox with text prints its text whether or not it is ticked. Only a
                     ' CheckBox with blank text prints a tick mark.
                     If ctl.GetType.ToString = "System.Windows.Forms.CheckBox" Then
-                        RecAreaPerson = CType(ctl, Windows.Forms.CheckBox)
-                        If RecAreaPerson.Checked = True Then
+                        ChkBox = CType(ctl, Windows.Forms.CheckBox)
+                        If ChkBox.Checked = True Then
                             Printer.Print("√")
                         End If
                     End If

@@ -20,8 +20,8 @@ Partial Public Class Form7
             DataGrid2.Top = KDNumber.Top + KDNumber.Height
             DataGrid2.Width = Image1.Left + Image1.Width - DataGrid2.Left
 
-            Dim fromCompany As String  '查询快递单：寄件人
-            fromCompany = GetKDCrop()
+            Dim KDCompany As String  '查询快递单：快递公司
+            KDCompany = GetKDCrop()
 
             Dim strconn As String
             strconn = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppPath & "/mdb/KD print.mdb"
@@ -42,7 +42,7 @@ Partial Public Class Form7
             Comm1.Parameters.AddWithValue("?", Trim(KDNumber.Text) & "%")
             ' If GetKDCrop returns Nothing, an empty string is used instead, so the parameter
             ' always carries a value.
-            Comm1.Parameters.AddWithValue("?", If(fromCompany, ""))
+            Comm1.Parameters.AddWithValue("?", If(KDCompany, ""))
             DataReader1 = Comm1.ExecuteReader()     '创建数据阅读器
             '--use loop to read the records into datagrid
             While DataReader1.Read()
@@ -370,8 +370,8 @@ Partial Public Class Form7
         Else
 
 
-            Dim fromCompany As String  '查询快递单：寄件人
-            fromCompany = GetKDCrop()
+            Dim KDCompany As String  '查询快递单：快递公司
+            KDCompany = GetKDCrop()
 
             Dim fromAddrS, toaddrS As String
             Dim strconn As String
@@ -388,7 +388,7 @@ Partial Public Class Form7
             strSQL = "SELECT * FROM ListOfKD where 快递单号=? and 快递公司=?"
             Comm1 = New OleDbCommand(strSQL, conn)           '创建命令对象
             Comm1.Parameters.AddWithValue("?", Trim(KDNumber.Text))
-            Comm1.Parameters.AddWithValue("?", If(fromCompany, ""))
+            Comm1.Parameters.AddWithValue("?", If(KDCompany, ""))
             DataReader1 = Comm1.ExecuteReader()     '创建数据阅读器
 
 
@@ -415,7 +415,7 @@ Partial Public Class Form7
             If DataReader1.HasRows Then
                 DataReader1.Close()
                 ' Answering No leaves the existing waybill untouched.
-                If MsgBox("快递单『" & fromCompany & " - " & Trim(KDNumber.Text) & "』已存在，你确定要更新该快递单的信息吗？" _
+                If MsgBox("快递单『" & KDCompany & " - " & Trim(KDNumber.Text) & "』已存在，你确定要更新该快递单的信息吗？" _
     , MsgBoxStyle.YesNo, "提示") = vbNo Then
                     conn.Close()
                     Exit Sub
@@ -491,7 +491,7 @@ Partial Public Class Form7
                 ' A blank remark is saved as 无, so 备注 is never empty.
                 Comm1.Parameters.AddWithValue("?", IIf(Trim(Remark.Text) = "", "无", Trim(Remark.Text)))
                 Comm1.Parameters.AddWithValue("?", Trim(KDNumber.Text))
-                Comm1.Parameters.AddWithValue("?", If(fromCompany, ""))
+                Comm1.Parameters.AddWithValue("?", If(KDCompany, ""))
                 Comm1.ExecuteNonQuery()
                 MsgBox("快递单更新完毕!")
             Else

@@ -104,16 +104,15 @@ Partial Public Class Form7
         Loop
         FileClose(1)
         CurrIniFile = iniFile
-        Dim WinHeight As Integer, FormHeightAddBorder As Integer
+        Dim WinHeight As Integer, FormWidthAddBorder As Integer
         Dim ratioWidth As Single, ratioHeight As Single
-        ' FormHeightAddBorder holds the outer width of the form.
         WinHeight = Me.Height
-        FormHeightAddBorder = Me.Width
+        FormWidthAddBorder = Me.Width
         ' 30 pixels of screen height are kept free. The rate is the larger of the two ratios, so
         ' the form fits both ways. A 1600x1000 form on a 1280x1024 screen gives 1.25 and 1000/994,
         ' about 1.006, so the rate is 1.25 and the new width is 1280.
-        If FormHeightAddBorder > Screen.PrimaryScreen.Bounds.Width Or WinHeight > Screen.PrimaryScreen.Bounds.Height - 30 Then
-            ratioWidth = FormHeightAddBorder / Screen.PrimaryScreen.Bounds.Width
+        If FormWidthAddBorder > Screen.PrimaryScreen.Bounds.Width Or WinHeight > Screen.PrimaryScreen.Bounds.Height - 30 Then
+            ratioWidth = FormWidthAddBorder / Screen.PrimaryScreen.Bounds.Width
             ratioHeight = WinHeight / (Screen.PrimaryScreen.Bounds.Height - 30)
             FormAutoSizeRate = IIf(ratioWidth > ratioHeight, ratioWidth, ratioHeight)
             For Each ctl In Me.Controls
@@ -140,7 +139,7 @@ Partial Public Class Form7
             ' scaled. For a height of 1000, a border of 39, a menu of 24 and a rate of 1.25:
             ' (1000-39-24)/1.25 = 749.6, rounded to 750, plus 63 gives 813.
             BorderHeight = Me.Height - Me.ClientRectangle.Height
-            Me.Width = FormHeightAddBorder / FormAutoSizeRate
+            Me.Width = FormWidthAddBorder / FormAutoSizeRate
             Me.Height = (WinHeight - BorderHeight - MenuStrip1.Height) / FormAutoSizeRate + BorderHeight + MenuStrip1.Height
         Else
             FormAutoSizeRate = 1

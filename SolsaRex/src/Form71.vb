@@ -38,13 +38,13 @@ Public Class Form71
         ReDim Flag(EndIndex)
         ReDim ControlName(EndIndex)
         Dim i As Integer
-        Dim Sql As String
+        Dim Title As String
         Dim Name As String
         For i = 0 To EndIndex
             Name = CheckedListBox1.Items(i).ToString
-            Sql = getINIdata(Form7.CurrIniFile, Name & ".Title")
+            Title = getINIdata(Form7.CurrIniFile, Name & ".Title")
             ControlName(i) = Name
-            CheckedListBox1.Items(i) = IIf(Sql = "", Name, Sql)
+            CheckedListBox1.Items(i) = IIf(Title = "", Name, Title)
             ' The tick is set again on the sorted, renamed row, where a runtime that does not move
             ' the check states along with the sorted items would have left it elsewhere.
             CheckedListBox1.SetItemChecked(i, Trim(getINIdata(Form7.CurrIniFile, Name & ".Visable")) = "True")

@@ -22,8 +22,8 @@ Public Class Form9
         Dim conn As New OleDbConnection(connStr)
         conn.Open()
         Dim selStr As String = "SELECT * FROM ListOfKD"
-        Dim adapter As New OleDbCommand(selStr, conn)
-        Dim reader As OleDbDataReader = adapter.ExecuteReader()
+        Dim cmd As New OleDbCommand(selStr, conn)
+        Dim reader As OleDbDataReader = cmd.ExecuteReader()
         Do While reader.Read()
             ' Columns 18 and 27 are read as Int32 and every other column as text, so a null in any
             ' text column stops the load.
@@ -97,10 +97,10 @@ Public Class Form9
         ' The database row with this waybill number and courier is deleted, the one the selected
         ' grid row shows.
         Dim selStr As String = "DELETE FROM ListOfKD WHERE 快递单号=? and 快递公司=?"
-        Dim adapter As New OleDbCommand(selStr, conn)
-        adapter.Parameters.AddWithValue("?", Me.DataGrid2.CurrentRow.Cells(0).Value.ToString)
-        adapter.Parameters.AddWithValue("?", Me.DataGrid2.CurrentRow.Cells(1).Value.ToString)
-        adapter.ExecuteNonQuery()
+        Dim cmd As New OleDbCommand(selStr, conn)
+        cmd.Parameters.AddWithValue("?", Me.DataGrid2.CurrentRow.Cells(0).Value.ToString)
+        cmd.Parameters.AddWithValue("?", Me.DataGrid2.CurrentRow.Cells(1).Value.ToString)
+        cmd.ExecuteNonQuery()
         conn.Close()
 
         Me.DataGrid2.Rows.Remove(DataGrid2.CurrentRow)
@@ -132,10 +132,10 @@ Public Class Form9
             Dim conn As New OleDbConnection(connStr)
             conn.Open()
             Dim selStr As String = "DELETE FROM ListOfKD WHERE 快递单号=? and 快递公司=?"
-            Dim adapter As New OleDbCommand(selStr, conn)
-            adapter.Parameters.AddWithValue("?", Me.DataGrid2.Rows(0).Cells(0).Value.ToString)
-            adapter.Parameters.AddWithValue("?", Me.DataGrid2.Rows(0).Cells(1).Value.ToString)
-            adapter.ExecuteNonQuery()
+            Dim cmd As New OleDbCommand(selStr, conn)
+            cmd.Parameters.AddWithValue("?", Me.DataGrid2.Rows(0).Cells(0).Value.ToString)
+            cmd.Parameters.AddWithValue("?", Me.DataGrid2.Rows(0).Cells(1).Value.ToString)
+            cmd.ExecuteNonQuery()
             conn.Close()
 
             Me.DataGrid2.Rows.Remove(DataGrid2.Rows(0))
@@ -153,8 +153,8 @@ Public Class Form9
         Dim conn As New OleDbConnection(connStr)
         conn.Open()
         Dim selStr As String = "Select * FROM ListOfKD WHERE 快递单号='" & IndexOfKD.ToString & "'"
-        Dim adapter As New OleDbCommand(selStr, conn)
-        Dim reader As OleDbDataReader = adapter.ExecuteReader()
+        Dim cmd As New OleDbCommand(selStr, conn)
+        Dim reader As OleDbDataReader = cmd.ExecuteReader()
         Do While reader.Read()
             With Form7
                 .fgAutoComplete = 0  ' 不允许填充地区选择列表
@@ -389,9 +389,9 @@ Public Class Form9
             ' a prefix match. For example, typing "SF" matches "SF123" but not "XSF1".
             selStr = "select * From ListOfKD where " & ComboBox1.Text & " like ?"
         End If
-        Dim adapter As New OleDbCommand(selStr, conn)
-        If Trim(TextBox1.Text) <> "" Then adapter.Parameters.AddWithValue("?", Trim(TextBox1.Text) & "%")
-        Dim reader As OleDbDataReader = adapter.ExecuteReader()
+        Dim cmd As New OleDbCommand(selStr, conn)
+        If Trim(TextBox1.Text) <> "" Then cmd.Parameters.AddWithValue("?", Trim(TextBox1.Text) & "%")
+        Dim reader As OleDbDataReader = cmd.ExecuteReader()
         Do While reader.Read()
             DataGrid2.Rows.Add(reader.GetString(0), reader.GetString(1), reader.GetString(2), reader.GetString(3), reader.GetString(4), reader.GetString(5), reader.GetString(6), reader.GetString(7), reader.GetString(8), reader.GetString(9), reader.GetString(10), reader.GetString(11), reader.GetString(12), reader.GetString(13), reader.GetString(14), reader.GetString(15), reader.GetString(16), reader.GetString(17), CStr(reader.GetInt32(18)), reader.GetString(19), reader.GetString(20), reader.GetString(21), reader.GetString(22), reader.GetString(23), reader.GetString(24), reader.GetString(25), reader.GetString(26), CStr(reader.GetInt32(27)), reader.GetString(28))
         Loop
@@ -413,9 +413,9 @@ Public Class Form9
         Else
             selStr = "select * From ListOfKD where " & ComboBox1.Text & " like ?"
         End If
-        Dim adapter As New OleDbCommand(selStr, conn)
-        If useFilter Then adapter.Parameters.AddWithValue("?", Trim(TextBox1.Text) & "%")
-        Dim reader As OleDbDataReader = adapter.ExecuteReader()
+        Dim cmd As New OleDbCommand(selStr, conn)
+        If useFilter Then cmd.Parameters.AddWithValue("?", Trim(TextBox1.Text) & "%")
+        Dim reader As OleDbDataReader = cmd.ExecuteReader()
         Do While reader.Read()
             DataGrid2.Rows.Add(reader.GetString(0), reader.GetString(1), reader.GetString(2), reader.GetString(3), reader.GetString(4), reader.GetString(5), reader.GetString(6), reader.GetString(7), reader.GetString(8), reader.GetString(9), reader.GetString(10), reader.GetString(11), reader.GetString(12), reader.GetString(13), reader.GetString(14), reader.GetString(15), reader.GetString(16), reader.GetString(17), CStr(reader.GetInt32(18)), reader.GetString(19), reader.GetString(20), reader.GetString(21), reader.GetString(22), reader.GetString(23), reader.GetString(24), reader.GetString(25), reader.GetString(26), CStr(reader.GetInt32(27)), reader.GetString(28))
         Loop

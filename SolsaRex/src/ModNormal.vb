@@ -24,12 +24,12 @@ ConnectErr1:
 
     '获取操作系统的主版本号
     Public Function GetOSMajorVer() As Integer
-        Dim s1 As String, s2 As String, s4 As Integer
+        Dim OSVersion As String, MajorVer As String, DotPos As Integer
         '获取版本字符串中.号所在的位置
-        s1 = My.Computer.Info.OSVersion
-        s4 = InStr(s1, ".")
-        s2 = Mid(s1, 1, s4 - 1)
-        Return Val(s2)
+        OSVersion = My.Computer.Info.OSVersion
+        DotPos = InStr(OSVersion, ".")
+        MajorVer = Mid(OSVersion, 1, DotPos - 1)
+        Return Val(MajorVer)
     End Function
 
     '读取INI文件指定项的值
