@@ -257,11 +257,9 @@ errhandler:
 
     Public Sub CmdSaveFastInputKeepPrice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSaveFastInputKeepPrice.Click
         Dim i As Short
-        Dim temp As Boolean
 
         ' Blank input shows a message and returns, which leaves the frame open.
-        temp = Trim(FastInputKeepPrice.Text) <> ""
-        If temp = True Then
+        If Trim(FastInputKeepPrice.Text) <> "" Then
             ' All five boxes are cleared first, so nothing from an earlier amount survives what
             ' StoTT writes.
             For i = 0 To 4
@@ -275,8 +273,7 @@ errhandler:
 
             ' Every box that is still empty after StoTT is marked with "×".
             For i = 0 To 4
-                temp = Trim(KeepPrice(i).Text) = ""
-                If temp Then KeepPrice(i).Text = "×"
+                If Trim(KeepPrice(i).Text) = "" Then KeepPrice(i).Text = "×"
             Next i
             FrameFastInputKeepPrice.Visible = False
         Else
@@ -292,15 +289,13 @@ errhandler:
         Dim MyConn As OleDb.OleDbConnection
         Dim MyCmd As OleDb.OleDbCommand
         Dim MyReader As OleDb.OleDbDataReader
-        Dim temp
 
         Dim strSelect As String
         ' This is set on every key press, not only on Enter, so it reflects the name box that was
         ' typed in last.
         fgSendOrReceiver = 1
 
-        If Trim(FromName.Text) <> "" And e.KeyChar = ChrW(13) Then temp = 1 Else temp = 0
-        If temp = 1 Then
+        If Trim(FromName.Text) <> "" And e.KeyChar = ChrW(13) Then
             '连接字符串
             strConnect = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppPath & "/mdb/KD print.mdb"
             '建立连接
@@ -427,13 +422,11 @@ errhandler:
         Dim MyConn As OleDb.OleDbConnection
         Dim MyCmd As OleDb.OleDbCommand
         Dim MyReader As OleDb.OleDbDataReader
-        Dim temp As Short
 
         Dim strSelect As String
         ' 2 marks the recipient box, as 1 does for the sender in FromName_KeyPress.
         fgSendOrReceiver = 2
-        If Trim(ToName.Text) <> "" And e.KeyChar = ChrW(13) Then temp = 1 Else temp = 0
-        If temp = 1 Then
+        If Trim(ToName.Text) <> "" And e.KeyChar = ChrW(13) Then
             '连接字符串
             strConnect = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppPath & "/mdb/KD print.mdb"
             '建立连接
@@ -543,13 +536,10 @@ errhandler:
 
     Private Sub KDNumber_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles KDNumber.DoubleClick
 
-        Dim MyStr As String
-
         DataGrid2.Visible = False
         ' Dir returns an empty string when LastGood.ini does not exist, so the list appears only
         ' once that file exists.
-        MyStr = Dir(AppPath & "\LastGood.ini")
-        If (MyStr <> "") Then
+        If Dir(AppPath & "\LastGood.ini") <> "" Then
             ListBox1.Left = KDNumber.Left
             ListBox1.Top = KDNumber.Top + KDNumber.Height
             ListBox1.Visible = True
@@ -562,12 +552,10 @@ errhandler:
         Dim MyConn As OleDb.OleDbConnection
         Dim MyCmd As OleDb.OleDbCommand
         Dim MyReader As OleDb.OleDbDataReader
-        Dim temp As Short
 
         Dim strSelect As String
 
-        If Trim(KDNumber.Text) <> "" And e.KeyChar = ChrW(13) Then temp = 1 Else temp = 0
-        If temp = 1 Then
+        If Trim(KDNumber.Text) <> "" And e.KeyChar = ChrW(13) Then
 
             '连接字符串
             strConnect = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppPath & "/mdb/KD print.mdb"

@@ -10,8 +10,6 @@ Partial Public Class Form7
         Dim p As Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.Printer
         Dim i As Integer
         Dim strTemp As String
-        Dim CmdText As String
-        Dim CurrSplit() As String
         Dim FontSize As Double
 
         ' Any command line containing "/Addr:" switches to quick-print mode; otherwise the title
@@ -231,7 +229,6 @@ Partial Public Class Form7
     ''' match the fields keep their values.
     ''' </summary>
     Private Sub LoadDefaultSender()
-        Dim j As Integer
         Dim DefaultSenderIndex As String
         Dim strConnectiongString2 As String
         Dim objConnect2 As OleDbConnection
@@ -383,12 +380,10 @@ Partial Public Class Form7
     End Sub
 
     Private Sub meuHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles meuHelp.Click
-        Dim intChecked As MsgBoxResult
-
         If Dir(AppPath & "\readme.txt") <> "" Then
             Shell("notepad " & AppPath & "\readme.txt", vbNormalFocus)
         Else
-            intChecked = MsgBox("帮助文件" & AppPath & "\readme.txt不存在！")
+            MsgBox("帮助文件" & AppPath & "\readme.txt不存在！")
         End If
     End Sub
 
@@ -427,7 +422,6 @@ Partial Public Class Form7
 
     Private Sub ChkKeepPrice_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkKeepPrice.CheckedChanged
         Dim i As Integer
-        Dim bg As Color
 
         ' A visible AssertValue means the layout uses one declared-value box; otherwise the five
         ' KeepPrice boxes are used, so KeepPrice must hold at least five controls.
@@ -461,7 +455,6 @@ Partial Public Class Form7
     End Sub
 
     Private Sub ChkPayAfterReceive_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkPayAfterReceive.CheckedChanged
-        Dim bg As Color
         If ChkPayAfterReceive.Checked Then
             AfterReceivePrice.Enabled = True
             AfterReceivePrice.BackColor = Color.White

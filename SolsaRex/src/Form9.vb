@@ -152,7 +152,7 @@ Public Class Form9
         Dim connStr As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & AppPath & "/mdb/KD print.mdb"
         Dim conn As New OleDbConnection(connStr)
         conn.Open()
-        Dim selStr As String = "Select * FROM ListOfKD WHERE 快递单号='" & IndexOfKD.ToString & "'"
+        Dim selStr As String = "Select * FROM ListOfKD WHERE 快递单号='" & IndexOfKD & "'"
         Dim cmd As New OleDbCommand(selStr, conn)
         Dim reader As OleDbDataReader = cmd.ExecuteReader()
         Do While reader.Read()

@@ -198,8 +198,7 @@ ConnectErr1:
     Public Function LenB(ByVal txt As String) As Integer
         Dim myEncoding As System.Text.Encoding = System.Text.Encoding.Default
         Dim myByte As Byte() = myEncoding.GetBytes(txt)
-        Dim FlashCounter As Integer = myByte.Length
-        Return FlashCounter
+        Return myByte.Length
     End Function
 
     '删除回车符
