@@ -40,16 +40,16 @@ Public Class Form92
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' The grid keeps a blank new-row at the end, so this counts saved rows only; 3 recipients
         ' give Rows.Count 4 and a count of 3.
-        Dim mintRowCount As Integer = DataGrid1.Rows.Count - 1
+        Dim rowCount As Integer = DataGrid1.Rows.Count - 1
 
-        If mintRowCount = 0 Then
+        If rowCount = 0 Then
             MsgBox("没有可供删除的收件人！")
             Exit Sub
         End If
 
         ' An index past the last saved row means the blank new-row is current, which has no record
         ' to delete.
-        If DataGrid1.CurrentRow Is Nothing OrElse DataGrid1.CurrentRow.Index > mintRowCount - 1 Then
+        If DataGrid1.CurrentRow Is Nothing OrElse DataGrid1.CurrentRow.Index > rowCount - 1 Then
             MsgBox("没有选中要删除的收件人!")
             Exit Sub
         End If
@@ -80,14 +80,14 @@ Public Class Form92
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim mintRowCount As Integer = DataGrid1.Rows.Count - 1
+        Dim rowCount As Integer = DataGrid1.Rows.Count - 1
 
-        If mintRowCount = 0 Then
+        If rowCount = 0 Then
             MsgBox("没有可供选择的收件人！", 0, "提示")
             Exit Sub
         End If
 
-        If DataGrid1.CurrentRow Is Nothing OrElse DataGrid1.CurrentRow.Index > mintRowCount - 1 Then
+        If DataGrid1.CurrentRow Is Nothing OrElse DataGrid1.CurrentRow.Index > rowCount - 1 Then
             MsgBox("没有选中收件人!")
             Exit Sub
         End If
