@@ -1,4 +1,4 @@
-''' <summary>The main window's jobs, through Form7 as the program joins it (opened directly, unregistered).</summary>
+''' <summary>What the main window does, through Form7 opened directly (so unregistered).</summary>
 <Collection("UI")>
 Public Class MainWindowTests
     Public Sub New()

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The jobs that start or end the program, run as a child process from its start command under the
+''' Starting and ending the program, run as a child process from its start command under the
 ''' test display: the licence check stays in force, so these go through Form1 unregistered.
 ''' </summary>
 <Collection("UI")>
